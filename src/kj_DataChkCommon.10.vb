@@ -45,7 +45,7 @@ Partial Module kj_DataChkCommon
                 ' Group 1 (entry 567) covers detail fields A_01 to A_08, A_09, A_11, A_13 to A_16
                 ' and A_18 to A_21, plus header fields A_22 and A_23. A_10, A_12 and A_17 are not
                 ' checked here.
-                err_no_239 = "1"
+                datacheck_se_errors.err_no_239 = "1"
                 ' Item slots 0 to 19 follow the order of the condition above, not numeric order.
                 ' A22 and A23 sit in slots 8 and 9, and A15 and A16 come after A18 and A19. Every
                 ' label is written whenever any field fails, so the report lists the whole group,
@@ -117,7 +117,7 @@ Partial Module kj_DataChkCommon
                Not kj_ChkPeriod(Trim(.C_49)) Then
                 ' This group writes no item numbers for entry 568. Only the flag and the return
                 ' value change.
-                err_no_240 = "1"
+                datacheck_se_errors.err_no_240 = "1"
                 ' Only byte 0 of Err_Flg is written, and its value is the Err_Knd entry selected
                 ' by kj_strIniUserType. So the flag value depends on the configured user type, and
                 ' the other bytes of Err_Flg keep what they held before. kj_strIniUserType must be
@@ -225,7 +225,7 @@ Partial Module kj_DataChkCommon
            Not kj_ChkPeriod(Trim(kj_se_private_rec(11).D_07)) Or _
            Not kj_ChkPeriod(Trim(kj_se_private_rec(12).D_07)) Then
             ' All 91 labels are written whenever any single field in the group fails.
-            err_no_241 = "1"
+            datacheck_se_errors.err_no_241 = "1"
             ' The slot is field position times 13 plus member index, with field positions D01 = 0
             ' to D07 = 6. For example, D04-7 is 3 × 13 + 7 = 46, and the last slot is D07-12 = 6 ×
             ' 13 + 12 = 90. The second dimension of Item must therefore reach at least 90. The
@@ -412,7 +412,7 @@ Partial Module kj_DataChkCommon
            Not kj_ChkPeriod(Trim(kj_se_private_rec(11).D_17)) Or _
            Not kj_ChkPeriod(Trim(kj_se_private_rec(12).D_17)) Then
             ' All 78 labels are written together whenever any single field fails.
-            err_no_242 = "1"
+            datacheck_se_errors.err_no_242 = "1"
             ' The slot is field position times 13 plus member index, with positions D08 = 0, D12 =
             ' 1, D13 = 2, D15 = 3, D16 = 4 and D17 = 5. For example, D15-5 is 3 × 13 + 5 = 44, and
             ' the last slot is D17-12 = 5 × 13 + 12 = 77.
@@ -511,7 +511,7 @@ ErrorProc:
         ' already flagged keep their flags, and groups after the failing statement are never
         ' checked. The error is reported only through err_no_000 and entry 0, and its details are
         ' not kept.
-        err_no_000 = "1"
+        datacheck_se_errors.err_no_000 = "1"
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1".PadRight(1, ChrW(0)) & vbNullChar)
         ' An error always counts as a failed check, even if no group had failed before it.
         Return (False)

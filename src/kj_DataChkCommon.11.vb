@@ -64,9 +64,9 @@ Partial Module kj_DataChkCommon
             ' A_04 must begin with the group number found above. When no table row matched,
             ' w_hoken_cod stays empty, so any non-empty A_04 fails here.
             If Microsoft.VisualBasic.Left(New String(kj_se_details_rec.A_04), 1) = w_hoken_cod Then
-                err_no_243 = "0"
+                datacheck_se_errors.err_no_243 = "0"
             Else
-                err_no_243 = "1"
+                datacheck_se_errors.err_no_243 = "1"
                 ' Field references are stored as the code plus NUL, padded with NULs to 8 bytes.
                 ' "D16-10" plus its NUL takes 7 bytes, so codes longer than 7 characters would not
                 ' fit the 8-byte slot.
@@ -84,7 +84,7 @@ Partial Module kj_DataChkCommon
             work_sonota_hiritu = 0
             work_tokuSTD_hiritu = 0
             work_kantoku_hiritu = 0
-            err_no_244 = "0"
+            datacheck_se_errors.err_no_244 = "0"
 
             '性別
             '2012.10.31
@@ -139,9 +139,9 @@ Partial Module kj_DataChkCommon
                 ' All three differences must lie strictly between -100 and 100. A value of exactly
                 ' ±100 fails.
                 If (work_tanki_hiritu > -100 And work_tanki_hiritu < 100) And (work_sonota_hiritu > -100 And work_sonota_hiritu < 100) And (work_tokuSTD_hiritu > -100 And work_tokuSTD_hiritu < 100) Then
-                    err_no_244 = "0"
+                    datacheck_se_errors.err_no_244 = "0"
                 Else
-                    err_no_244 = "1"
+                    datacheck_se_errors.err_no_244 = "1"
                     kj_errmsg_item_info_se.Item(572, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_item_info_se.Item(572, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B43" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_item_info_se.Item(572, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44" & vbNullChar).PadRight(8, Chr(0)))
@@ -158,10 +158,10 @@ Partial Module kj_DataChkCommon
             End If
 
             '単価符号
-            err_no_245 = "0"
+            datacheck_se_errors.err_no_245 = "0"
             If IsNumeric(Trim(New String(kj_se_details_rec.A_21))) Then
                 If CDec(Trim(New String(kj_se_details_rec.A_21))) = 8 Then
-                    err_no_245 = "1"
+                    datacheck_se_errors.err_no_245 = "1"
                     kj_errmsg_item_info_se.Item(573, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(573).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     SE_chkSetaiSeventh = False
@@ -169,13 +169,13 @@ Partial Module kj_DataChkCommon
             End If
 
             'ヘッダーレコード
-            err_no_246 = "0"
+            datacheck_se_errors.err_no_246 = "0"
             If IsNumeric(Trim(New String(kj_header_rec.A_22))) Then
                 ' A numeric A_22 fails only when it equals zero. A non-numeric A_22 fails only
                 ' when it is blank and A_08 is not "1". Any other non-numeric text passes this
                 ' rule.
                 If CDec(Trim(New String(kj_header_rec.A_22))) = 0 Then
-                    err_no_246 = "1"
+                    datacheck_se_errors.err_no_246 = "1"
                     ' A08 is listed with A22 because the blank case depends on A_08.
                     kj_errmsg_item_info_se.Item(574, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_item_info_se.Item(574, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A22" & vbNullChar).PadRight(8, Chr(0)))
@@ -185,7 +185,7 @@ Partial Module kj_DataChkCommon
             Else
                 If New String(kj_se_details_rec.A_08) <> "1" And _
                    Trim(New String(kj_header_rec.A_22)) = "" Then
-                    err_no_246 = "1"
+                    datacheck_se_errors.err_no_246 = "1"
                     kj_errmsg_item_info_se.Item(574, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_item_info_se.Item(574, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A22" & vbNullChar).PadRight(8, Chr(0)))
                     kj_errmsg_info_se.Err_Renamed(574).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -194,7 +194,7 @@ Partial Module kj_DataChkCommon
             End If
 
             'ヘッダーレコード
-            err_no_247 = "0"
+            datacheck_se_errors.err_no_247 = "0"
             If IsNumeric(Trim(New String(kj_header_rec.A_23))) Then
                 ' An A_23 of 430000 or less is accepted only with A_08 "6", "7" or "8". Above
                 ' 430000 no A_08 value is checked.
@@ -203,7 +203,7 @@ Partial Module kj_DataChkCommon
                        New String(kj_se_details_rec.A_08) = "7" Or _
                        New String(kj_se_details_rec.A_08) = "8" Then
                     Else
-                        err_no_247 = "1"
+                        datacheck_se_errors.err_no_247 = "1"
                         kj_errmsg_item_info_se.Item(575, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_item_info_se.Item(575, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A23" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_info_se.Err_Renamed(575).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -213,7 +213,7 @@ Partial Module kj_DataChkCommon
             End If
 
             'D16:限度額超え
-            err_no_248 = "0"
+            datacheck_se_errors.err_no_248 = "0"
             work1 = 0
             work2 = 0
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then
@@ -245,7 +245,7 @@ Partial Module kj_DataChkCommon
                         ' B41 fails at 30% or more of the D16 total. For example, a total of 10000
                         ' fails with B41 = 3000 (exactly 30) and passes with B41 = 2999.
                         If ((work2 / work1) * 100) >= 30 Then
-                            err_no_248 = "1"
+                            datacheck_se_errors.err_no_248 = "1"
                             kj_errmsg_item_info_se.Item(576, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_item_info_se.Item(576, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0" & vbNullChar).PadRight(8, Chr(0)))
                             kj_errmsg_item_info_se.Item(576, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D16-0" & vbNullChar).PadRight(8, Chr(0)))
@@ -270,7 +270,7 @@ Partial Module kj_DataChkCommon
 
 
             'D08 請求点数
-            err_no_249 = "0"
+            datacheck_se_errors.err_no_249 = "0"
             work1 = 0
             work2 = 0
             work_ed = 0
@@ -298,7 +298,7 @@ Partial Module kj_DataChkCommon
                     ' ±20,000,000. For example, A_23 = 25,000,000 with sums 3,000,000 and
                     ' 1,000,000 leaves 21,000,000, which fails. A non-numeric A_23 counts as 0.
                     If ((work_ed - work1 - work2) <= -20000000 Or (work_ed - work1 - work2) >= 20000000) Then
-                        err_no_249 = "1"
+                        datacheck_se_errors.err_no_249 = "1"
                         kj_errmsg_item_info_se.Item(577, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A23" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_item_info_se.Item(577, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-0" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_item_info_se.Item(577, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-1" & vbNullChar).PadRight(8, Chr(0)))
@@ -345,7 +345,7 @@ Partial Module kj_DataChkCommon
             'D05-10
             'D05-11
             'D05-12
-            err_no_250 = "0"
+            datacheck_se_errors.err_no_250 = "0"
             work1 = 0
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then
                 If CDec(Trim(New String(kj_se_details_rec.D_00))) >= 1 Then
@@ -376,7 +376,7 @@ Partial Module kj_DataChkCommon
                     Next
 
                     If work1 = 1 Then
-                        err_no_250 = "1"
+                        datacheck_se_errors.err_no_250 = "1"
                         kj_errmsg_item_info_se.Item(578, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-0" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_item_info_se.Item(578, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-1" & vbNullChar).PadRight(8, Chr(0)))
                         kj_errmsg_item_info_se.Item(578, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-2" & vbNullChar).PadRight(8, Chr(0)))
@@ -424,8 +424,8 @@ Partial Module kj_DataChkCommon
             'D17-12
             'D18-0
             '_v07 20130329↓
-            For kk = 0 To UBound(err_no_251) - 1
-                err_no_251(kk) = "0"
+            For kk = 0 To UBound(datacheck_se_errors.err_no_251) - 1
+                datacheck_se_errors.err_no_251(kk) = "0"
             Next
 
             ' Unlike the rules above, D_00 is not required to be at least 1 here. A D_00 of 0
@@ -441,7 +441,7 @@ Partial Module kj_DataChkCommon
                             If New String(.D_18) = "1" Or _
                                 New String(.D_18) = "2" Then
                             Else
-                                err_no_251(kk) = "1"
+                                datacheck_se_errors.err_no_251(kk) = "1"
                                 ' Member kk uses error slot 579 + kk. With members 0 to 12 this
                                 ' covers slots 579 to 591, directly below the D15 slots that start
                                 ' at 592.
@@ -454,8 +454,8 @@ Partial Module kj_DataChkCommon
             End If
 
             '_v07 20130329↓
-            For kk = 0 To UBound(err_no_252) - 1
-                err_no_252(kk) = "0"
+            For kk = 0 To UBound(datacheck_se_errors.err_no_252) - 1
+                datacheck_se_errors.err_no_252(kk) = "0"
             Next
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then
                 For kk = 0 To CShort(Trim(New String(kj_se_details_rec.D_00))) - 1
@@ -465,7 +465,7 @@ Partial Module kj_DataChkCommon
                             ' For D_06 "1" or "4", a D_15 of "0" or blank fails. Member kk uses
                             ' slot 592 + kk, which covers 592 to 604 for 13 members.
                             If Trim(New String(.D_15)) = "0" Or Trim(New String(.D_15)) = "" Then
-                                err_no_252(kk) = "1"
+                                datacheck_se_errors.err_no_252(kk) = "1"
                                 kj_errmsg_info_se.Err_Renamed(592 + kk).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(592 + kk).Err_Knd(kj_strIniUserType)
                                 SE_chkSetaiSeventh = False
                             End If
@@ -475,7 +475,7 @@ Partial Module kj_DataChkCommon
             End If
 
             '6歳 外来年間上限対象者として処理
-            err_no_253 = "0"
+            datacheck_se_errors.err_no_253 = "0"
             work1 = 0
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then
                 For kk = 0 To CShort(Trim(New String(kj_se_details_rec.D_00))) - 1
@@ -521,14 +521,14 @@ Partial Module kj_DataChkCommon
             '算定理由エラーがある時
             If work2 > 0 And work_ed > 0 Then
                 If work1 = 0 Then
-                    err_no_253 = "1"
+                    datacheck_se_errors.err_no_253 = "1"
                     kj_errmsg_info_se.Err_Renamed(605).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(605).Err_Knd(kj_strIniUserType)
                     SE_chkSetaiSeventh = False
                 End If
             End If
 
             '6歳 外来年間上限対象者として処理
-            err_no_254 = "0"
+            datacheck_se_errors.err_no_254 = "0"
             work1 = 0
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then
                 For kk = 0 To CShort(Trim(New String(kj_se_details_rec.D_00))) - 1
@@ -563,14 +563,14 @@ Partial Module kj_DataChkCommon
                 End If
                 If work2 > 0 And work_ed > 0 Then
                 Else
-                    err_no_254 = "1"
+                    datacheck_se_errors.err_no_254 = "1"
                     kj_errmsg_info_se.Err_Renamed(606).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(606).Err_Knd(kj_strIniUserType)
                     SE_chkSetaiSeventh = False
                 End If
             End If
 
             '編集データチェック　給付割合が０以外の時、決定点数が０ということはない
-            err_no_255 = "0"
+            datacheck_se_errors.err_no_255 = "0"
             work2 = 0
             work_ed = 0
             If IsNumeric(Trim(New String(kj_se_details_rec.B_51))) Then
@@ -586,32 +586,32 @@ Partial Module kj_DataChkCommon
                 If work2 = 0 And work_ed = 0 Then
                     'なにもしない
                 Else
-                    err_no_255 = "1"
+                    datacheck_se_errors.err_no_255 = "1"
                     kj_errmsg_info_se.Err_Renamed(607).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(607).Err_Knd(kj_strIniUserType)
                     SE_chkSetaiSeventh = False
                 End If
             End If
 
             '編集データチェック　決定年月 < 負担金額適用年月の時、適用区分は存在
-            err_no_256 = "0"
+            datacheck_se_errors.err_no_256 = "0"
             ' A_22 and A_23 must both be blank or both be filled. These two tests cover each
             ' one-sided case, and both use slot 608.
             If Trim(New String(kj_header_rec.A_22)) = "" And _
                 Trim(New String(kj_header_rec.A_23)) <> "" Then
-                err_no_256 = "1"
+                datacheck_se_errors.err_no_256 = "1"
                 kj_errmsg_info_se.Err_Renamed(608).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(608).Err_Knd(kj_strIniUserType)
                 SE_chkSetaiSeventh = False
             End If
             If Trim(New String(kj_header_rec.A_23)) = "" And _
                 Trim(New String(kj_header_rec.A_22)) <> "" Then
-                err_no_256 = "1"
+                datacheck_se_errors.err_no_256 = "1"
                 kj_errmsg_info_se.Err_Renamed(608).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(608).Err_Knd(kj_strIniUserType)
                 SE_chkSetaiSeventh = False
             End If
 
             'A22 被保険者負担区分
             'A23 確認者通番号
-            err_no_257 = "0"
+            datacheck_se_errors.err_no_257 = "0"
             If IsNumeric(Trim(New String(kj_header_rec.A_22))) Then
                 ' An A_22 in 1..99 requires A_23 to be numeric and within 0..99999999999. An A_22
                 ' outside 1..99 is not checked in this direction.
@@ -622,12 +622,12 @@ Partial Module kj_DataChkCommon
                         If ((0 <= CDec(Trim(New String(kj_header_rec.A_23)))) And _
                             (CDec(Trim(New String(kj_header_rec.A_23))) <= 99999999999)) Then
                         Else
-                            err_no_257 = "1"
+                            datacheck_se_errors.err_no_257 = "1"
                             kj_errmsg_info_se.Err_Renamed(609).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(609).Err_Knd(kj_strIniUserType)
                             SE_chkSetaiSeventh = False
                         End If
                     Else
-                        err_no_257 = "1"
+                        datacheck_se_errors.err_no_257 = "1"
                         kj_errmsg_info_se.Err_Renamed(609).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(609).Err_Knd(kj_strIniUserType)
                         SE_chkSetaiSeventh = False
                     End If
@@ -644,13 +644,13 @@ Partial Module kj_DataChkCommon
                         If ((1 <= CDec(Trim(New String(kj_header_rec.A_22)))) And _
                             (CDec(Trim(New String(kj_header_rec.A_22))) <= 99)) Then
                         Else
-                            err_no_257 = "1"
+                            datacheck_se_errors.err_no_257 = "1"
                             kj_errmsg_info_se.Err_Renamed(609).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(609).Err_Knd(kj_strIniUserType)
                             SE_chkSetaiSeventh = False
                             Exit Function
                         End If
                     Else
-                        err_no_257 = "1"
+                        datacheck_se_errors.err_no_257 = "1"
                         kj_errmsg_info_se.Err_Renamed(609).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(609).Err_Knd(kj_strIniUserType)
                         SE_chkSetaiSeventh = False
                         Exit Function
@@ -664,7 +664,7 @@ Partial Module kj_DataChkCommon
 chk_err:
         ' The general error is recorded in slot 0 with flag "1". This is distinct from the "2"
         ' flags that rule failures use.
-        err_no_000 = "1"
+        datacheck_se_errors.err_no_000 = "1"
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
         SE_chkSetaiSeventh = False
     End Function

@@ -534,7 +534,7 @@ Partial Module kj_DataChkCommon
                         ' kj_strIniValUsedYear minus 1, reformatted to two digits. For example,
                         ' "07" becomes "06". The day is still 30.
                         w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
-                        If kj_GetAge(kj_se_private_rec(w_wId).D_05, w_dCmn2, w_dCmn1) Then
+                        If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
                             If CStr(w_dCmn1) = "?" Then
                             Else
                                 ' Only ages 55 to 64 pass. For example, 54 or 65 warns.
@@ -565,7 +565,7 @@ Partial Module kj_DataChkCommon
                     If (String.Concat(kj_se_private_rec(w_wId).D_02) = "3") Then
                         w_dCmn1 = ""
                         w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
-                        If kj_GetAge(kj_se_private_rec(w_wId).D_05, w_dCmn2, w_dCmn1) Then
+                        If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
                             If CStr(w_dCmn1) = "?" Then
                             Else
                                 ' Ages of 65 and over warn. An unknown age is skipped.

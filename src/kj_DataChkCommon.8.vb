@@ -23,11 +23,11 @@ Partial Module kj_DataChkCommon
         Dim wkD_16 As Double
         With kj_se_details_rec
             '1.入院期間、外来期間のチェック
-            err_no_196 = "0"
+            datacheck_se_errors.err_no_196 = "0"
             ' Together with the next check, A_13 and A_18 must be both zero or both nonzero. Each
             ' direction has its own slot, listing the empty item first.
             If CNum(.A_13) > 0 And CNum(.A_18) = 0 Then
-                err_no_196 = "1"
+                datacheck_se_errors.err_no_196 = "1"
                 ' Item codes are code page 932 bytes, null-terminated and padded with nulls to 8
                 ' characters. For example, "A18" becomes 3 letters plus 5 nulls, 8 bytes. Err_Flg
                 ' is one character plus a null.
@@ -37,9 +37,9 @@ Partial Module kj_DataChkCommon
                 errflg = False
             End If
 
-            err_no_197 = "0"
+            datacheck_se_errors.err_no_197 = "0"
             If CNum(.A_18) > 0 And CNum(.A_13) = 0 Then
-                err_no_197 = "1"
+                datacheck_se_errors.err_no_197 = "1"
                 kj_errmsg_item_info_se.Item(513, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A13" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_item_info_se.Item(513, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A18" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_info_se.Err_Renamed(513).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -47,13 +47,13 @@ Partial Module kj_DataChkCommon
             End If
 
             '負傷原因（A08)が柔道整復療養費のみの場合、柔整の負傷原因(B46)が必須
-            err_no_198 = "0"
+            datacheck_se_errors.err_no_198 = "0"
             ' Net rule for A_21 of 2, 5 or 6: the record fails unless A_08 is not 1 and B_46 is
             ' nonzero. Only one branch runs, so slot 514 lists just the items of the case that
             ' applied.
             If CNum(.A_21) = 2 Or CNum(.A_21) = 5 Or CNum(.A_21) = 6 Then
                 If CNum(.A_08) = 1 And CNum(.B_46) = 0 Then
-                    err_no_198 = "1"
+                    datacheck_se_errors.err_no_198 = "1"
                     kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B46" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(514, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
@@ -63,14 +63,14 @@ Partial Module kj_DataChkCommon
                     ' Reached when A_08 is 1 and B_46 is nonzero. A_08 = 1 is rejected here on its
                     ' own, listing A08 and A21 only.
                     If CNum(.A_08) = 1 Then
-                        err_no_198 = "1"
+                        datacheck_se_errors.err_no_198 = "1"
                         kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A08" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_info_se.Err_Renamed(514).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
                         errflg = False
                     Else
                         If CNum(.B_46) = 0 Then
-                            err_no_198 = "1"
+                            datacheck_se_errors.err_no_198 = "1"
                             kj_errmsg_item_info_se.Item(514, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B46" & vbNullChar).PadRight(8, vbNullChar))
                             kj_errmsg_item_info_se.Item(514, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                             kj_errmsg_info_se.Err_Renamed(514).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
@@ -85,10 +85,10 @@ Partial Module kj_DataChkCommon
             '　ここでは、入院と外来の内容が違っていることを想定する
             'A21.外来。訪問にまたがらない。からかちゃだめ。
             '   保険者番号、被保険者記号、番号、本人家族区分、被保険者氏名、被保険者生年月日、被保険者性別、給付区分
-            err_no_199 = "0"
-            err_no_200 = "0"
-            err_no_201 = "0"
-            err_no_202 = "0"
+            datacheck_se_errors.err_no_199 = "0"
+            datacheck_se_errors.err_no_200 = "0"
+            datacheck_se_errors.err_no_201 = "0"
+            datacheck_se_errors.err_no_202 = "0"
             Dim cnt As Short
             Dim tmpData As Double
             ' Only records with A_21 of 1, 3 or 5 are cross-checked. Those with 3 or 5 must share
@@ -105,7 +105,7 @@ Partial Module kj_DataChkCommon
 
                         If CNum(.A_21) = 3 Or CNum(.A_21) = 5 Then
                             If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
-                                err_no_199 = "1"
+                                datacheck_se_errors.err_no_199 = "1"
                                 ' Every mismatching record rewrites the same slot, so each slot is
                                 ' flagged once however many records differ.
                                 kj_errmsg_item_info_se.Item(515, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44" & vbNullChar).PadRight(8, vbNullChar))
@@ -115,7 +115,7 @@ Partial Module kj_DataChkCommon
                             End If
 
                             If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
-                                err_no_200 = "1"
+                                datacheck_se_errors.err_no_200 = "1"
                                 kj_errmsg_item_info_se.Item(516, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E44" & vbNullChar).PadRight(8, vbNullChar))
                                 kj_errmsg_item_info_se.Item(516, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                                 kj_errmsg_info_se.Err_Renamed(516).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -129,7 +129,7 @@ Partial Module kj_DataChkCommon
                         If tmpData = 1 Then
                             If CNum(.A_21) = 1 Then
                                 If CNum(.B_44) <> CNum(kj_se_details_All_rec(i).B_44) Then
-                                    err_no_201 = "1"
+                                    datacheck_se_errors.err_no_201 = "1"
                                     kj_errmsg_item_info_se.Item(517, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B44" & vbNullChar).PadRight(8, vbNullChar))
                                     kj_errmsg_item_info_se.Item(517, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                                     kj_errmsg_info_se.Err_Renamed(517).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -137,7 +137,7 @@ Partial Module kj_DataChkCommon
                                 End If
 
                                 If CNum(.E_44) <> CNum(kj_se_details_All_rec(i).E_44) Then
-                                    err_no_202 = "1"
+                                    datacheck_se_errors.err_no_202 = "1"
                                     kj_errmsg_item_info_se.Item(518, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E44" & vbNullChar).PadRight(8, vbNullChar))
                                     kj_errmsg_item_info_se.Item(518, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                                     kj_errmsg_info_se.Err_Renamed(518).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -152,13 +152,13 @@ Partial Module kj_DataChkCommon
             End If
 
             '追記　20130626
-            err_no_203 = "0"
+            datacheck_se_errors.err_no_203 = "0"
             ' For A_21 = 7, the sum of B_47, E_47 and C_47 must be positive. The empty Then branch
             ' is the passing case.
             If CNum(.A_21) = 7 Then
                 If CNum(.B_47) + CNum(.E_47) + CNum(.C_47) > 0 Then
                 Else
-                    err_no_203 = "1"
+                    datacheck_se_errors.err_no_203 = "1"
                     kj_errmsg_item_info_se.Item(519, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A21" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(519, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(519, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, vbNullChar))
@@ -171,10 +171,10 @@ Partial Module kj_DataChkCommon
 
             'B41(総括の診療日数）とE41（部位算定）
 
-            err_no_217 = "0"
+            datacheck_se_errors.err_no_217 = "0"
             ' B_41 and E_41 must be both zero or both nonzero.
             If (CNum(.B_41) = 0 And CNum(.E_41) > 0) Or (CNum(.B_41) > 0 And CNum(.E_41) = 0) Then
-                err_no_217 = "1"
+                datacheck_se_errors.err_no_217 = "1"
                 kj_errmsg_item_info_se.Item(533, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_item_info_se.Item(533, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E41" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_info_se.Err_Renamed(533).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -182,10 +182,10 @@ Partial Module kj_DataChkCommon
             End If
 
             'B43(初検料）必須
-            err_no_218 = "0"
+            datacheck_se_errors.err_no_218 = "0"
             ' Both B_43 and E_43 must be nonzero. Either one at zero fails.
             If CNum(.B_43) = 0 Or CNum(.E_43) = 0 Then
-                err_no_218 = "1"
+                datacheck_se_errors.err_no_218 = "1"
                 kj_errmsg_item_info_se.Item(534, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B43" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_item_info_se.Item(534, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E43" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_info_se.Err_Renamed(534).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
@@ -194,10 +194,10 @@ Partial Module kj_DataChkCommon
 
 
             '#1256
-            err_no_219 = "0"
+            datacheck_se_errors.err_no_219 = "0"
             ' B_47 and E_47 must be both zero or both nonzero.
             If (CNum(.B_47) = 0 And CNum(.E_47) > 0) Or (CNum(.B_47) > 0 And CNum(.E_47) = 0) Then
-                err_no_219 = "1"
+                datacheck_se_errors.err_no_219 = "1"
                 kj_errmsg_item_info_se.Item(535, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_item_info_se.Item(535, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, vbNullChar))
                 kj_errmsg_info_se.Err_Renamed(535).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -207,11 +207,11 @@ Partial Module kj_DataChkCommon
 
             'C47の場合、B47,E47は必須　20140410
             '#1287
-            err_no_220 = "0"
+            datacheck_se_errors.err_no_220 = "0"
             ' Any nonzero C_47 requires both B_47 and E_47 to be nonzero.
             If CNum(.C_47) > 0 Then
                 If CNum(.B_47) = 0 Or CNum(.E_47) = 0 Then
-                    err_no_220 = "1"
+                    datacheck_se_errors.err_no_220 = "1"
                     kj_errmsg_item_info_se.Item(536, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B47" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(536, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E47" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(536, 2).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C47" & vbNullChar).PadRight(8, vbNullChar))
@@ -221,12 +221,12 @@ Partial Module kj_DataChkCommon
             End If
 
             '負傷日数>0　then　1日単価> 入院上限　2014年４月改正　追記　20140410
-            err_no_221 = "0"
+            datacheck_se_errors.err_no_221 = "0"
             ' While B_45 is below the configured threshold, B_48 must not be positive. The E and C
             ' checks that follow apply the same rule to their own threshold.
             If CNum(.B_45) < CNum(kj_strIniValIryoFuka) Then
                 If CNum(.B_48) > 0 Then
-                    err_no_221 = "1"
+                    datacheck_se_errors.err_no_221 = "1"
                     kj_errmsg_item_info_se.Item(537, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B48" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(537, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B45" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(537).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -234,10 +234,10 @@ Partial Module kj_DataChkCommon
                 End If
             End If
 
-            err_no_222 = "0"
+            datacheck_se_errors.err_no_222 = "0"
             If CNum(.E_45) < CNum(kj_strIniValKokiFuka) Then
                 If CNum(.E_48) > 0 Then
-                    err_no_222 = "1"
+                    datacheck_se_errors.err_no_222 = "1"
                     kj_errmsg_item_info_se.Item(538, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E48" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(538, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("E45" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(538).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -245,11 +245,11 @@ Partial Module kj_DataChkCommon
                 End If
             End If
 
-            err_no_223 = "0"
+            datacheck_se_errors.err_no_223 = "0"
 
             If CNum(.C_45) < CNum(kj_strIniValKaigoFuka) Then
                 If CNum(.C_48) > 0 Then
-                    err_no_223 = "1"
+                    datacheck_se_errors.err_no_223 = "1"
                     kj_errmsg_item_info_se.Item(539, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C48" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(539, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C45" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(539).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -261,12 +261,12 @@ Partial Module kj_DataChkCommon
 
             '（２）柔整用申請書に関する共通チェック（詳細０）
             'D02(性別）
-            err_no_224 = "0"
+            datacheck_se_errors.err_no_224 = "0"
             ' Only the first private record's D_02 is tested. With A_06 = 2 a D_02 of 4 fails.
             If CNum(.A_06) = 2 Then
                 If IsNumeric(Trim(.D_00)) Then
                     If CNum(kj_se_private_rec(0).D_02) = 4 Then
-                        err_no_224 = "1"
+                        datacheck_se_errors.err_no_224 = "1"
                         kj_errmsg_item_info_se.Item(540, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D02-0" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_item_info_se.Item(540, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A06" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_info_se.Err_Renamed(540).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
@@ -275,8 +275,8 @@ Partial Module kj_DataChkCommon
                 End If
             End If
 
-            For i = 0 To UBound(err_no_225) - 1
-                err_no_225(i) = "0"
+            For i = 0 To UBound(datacheck_se_errors.err_no_225) - 1
+                datacheck_se_errors.err_no_225(i) = "0"
             Next i
 
             If IsNumeric(Trim(.D_00)) Then
@@ -287,7 +287,7 @@ Partial Module kj_DataChkCommon
                         'D15（コメント）がある場合、これ以外ならチェック
                         If (CNum(kj_se_private_rec(i).D_15) = 430000 Or CNum(kj_se_private_rec(i).D_15) = 290000 Or CNum(kj_se_private_rec(i).D_15) = 150000 Or CNum(kj_se_private_rec(i).D_15) = 0) And Trim(kj_se_private_rec(i).D_15) <> "" Then
                         Else
-                            err_no_225(i) = "1"
+                            datacheck_se_errors.err_no_225(i) = "1"
                             ' Record i reports in slot 541 + i. Slot 554 belongs to the D08-0
                             ' check below, so records 0 to 12 keep distinct slots.
                             kj_errmsg_item_info_se.Item(541 + i, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-" & i & vbNullChar).PadRight(8, vbNullChar))
@@ -337,11 +337,11 @@ Partial Module kj_DataChkCommon
 
             'D决定金額申請
             '追加　51課題
-            err_no_204 = "0"
+            datacheck_se_errors.err_no_204 = "0"
             ' wkD_16 can only be nonzero when D_00 is numeric, so the inner test always holds once
             ' this branch is reached.
             If wkD_16 < 0 Then
-                err_no_204 = "1"
+                datacheck_se_errors.err_no_204 = "1"
                 If IsNumeric(Trim(.D_00)) Then
                     kj_errmsg_item_info_se.Item(520, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D16-0" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(520).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
@@ -355,13 +355,13 @@ Partial Module kj_DataChkCommon
 
             'wkD_16:決定金額
 
-            err_no_226 = "0"
+            datacheck_se_errors.err_no_226 = "0"
             ' Below 430000 total days, the decision-amount total must be exactly 0, and a negative
             ' total also fails.
             If wkD_12 < 430000 Then 'cnst_Protect　2014年４月改正 未満に修正
                 If wkD_16 = 0 Then
                 Else
-                    err_no_226 = "1"
+                    datacheck_se_errors.err_no_226 = "1"
                     kj_errmsg_item_info_se.Item(554, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D08-0" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(554).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     errflg = False
@@ -374,7 +374,7 @@ Partial Module kj_DataChkCommon
 
             '生年月日、認定日、施術日を比較チェック
             '　認定日が39歳か66歳で生年月日と比較して歳入でない場合はエラーにする
-            err_no_227 = "0"
+            datacheck_se_errors.err_no_227 = "0"
             If IsNumeric(Trim(.D_00)) Then
 
                 For i = 0 To CShort(Trim(.D_00)) - 1
@@ -409,7 +409,7 @@ Partial Module kj_DataChkCommon
 
                     ' With no record in the age range, only a nonzero C_45 is an error.
                     If CNum(.C_45) > 0 Then
-                        err_no_227 = "1"
+                        datacheck_se_errors.err_no_227 = "1"
                         kj_errmsg_item_info_se.Item(555, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("D05-0" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_info_se.Err_Renamed(555).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         errflg = False
@@ -418,11 +418,11 @@ Partial Module kj_DataChkCommon
             End If
 
             '＊初検年月比較チェック
-            err_no_228 = "0"
+            datacheck_se_errors.err_no_228 = "0"
             ' A nonzero C_45 requires a nonzero C_43.
             If CNum(.C_45) > 0 Then
                 If CNum(.C_43) = 0 Then
-                    err_no_228 = "1"
+                    datacheck_se_errors.err_no_228 = "1"
                     kj_errmsg_item_info_se.Item(556, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C43" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_item_info_se.Item(556, 1).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("C45" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(556).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
@@ -431,13 +431,13 @@ Partial Module kj_DataChkCommon
             End If
 
             '＊同意書年月比較チェック
-            err_no_229 = "0"
+            datacheck_se_errors.err_no_229 = "0"
             If IsNumeric(Trim(.D_00)) Then
                 ' D_02 is compared as text, not through CNum, so only the exact strings "1", "2"
                 ' and "3" match. Values like " 1" or "01" do not.
                 If (kj_se_private_rec(0).D_02 = "1" Or kj_se_private_rec(0).D_02 = "2" Or kj_se_private_rec(0).D_02 = "3") And wkD_16 = 0 Then
                     If CNum(.B_41) > 0 Then
-                        err_no_229 = "1"
+                        datacheck_se_errors.err_no_229 = "1"
                         kj_errmsg_item_info_se.Item(557, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B41" & vbNullChar).PadRight(8, vbNullChar))
                         kj_errmsg_info_se.Err_Renamed(557).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                         errflg = False
@@ -446,10 +446,10 @@ Partial Module kj_DataChkCommon
             End If
 
             'D決定金額　2014年４月改正　追記　20140410
-            err_no_230 = "0"
+            datacheck_se_errors.err_no_230 = "0"
             If wkD_13 > 20000000 Then
                 If CNum(.B_48) = 0 Then
-                    err_no_230 = "1"
+                    datacheck_se_errors.err_no_230 = "1"
                     kj_errmsg_item_info_se.Item(558, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("B48" & vbNullChar).PadRight(8, vbNullChar))
                     kj_errmsg_info_se.Err_Renamed(558).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
                     ' This is the last check, so returning here gives the same result as reaching
@@ -463,7 +463,7 @@ Partial Module kj_DataChkCommon
 ' Any runtime error lands here, for example an index past an array bound or the CShort overflow.
 ' Flags written before the error stay set, and slot 0 is flagged in addition.
 err_handle:
-        err_no_000 = "1"
+        datacheck_se_errors.err_no_000 = "1"
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
         Return False
     End Function
