@@ -317,7 +317,7 @@ Partial Module kj_HFVariable_v09
     Public kj_header_rec As header_rec
 
     '-------------------------------------------------------------------------------------
-    '機能：世帯員レコード　kj_se_private_rec(0)～(D_00 - 1)
+    '機能：世帯員レコード　kj_se_private_rec(0)～(D_00 - 1)、最大１３人（0～12）
     '-------------------------------------------------------------------------------------
     Structure se_private_format
         Dim SETAI_REC_NO() As Char
@@ -335,7 +335,7 @@ Partial Module kj_HFVariable_v09
         Dim D_17() As Char
         Dim D_18() As Char
     End Structure
-    Public kj_se_private_rec() As se_private_format
+    Public kj_se_private_rec(12) As se_private_format
 
     'エラー情報
     '=====================================================================================
