@@ -11,6 +11,8 @@ Module Program
         LoadErrorTables()
         InsurerCheck()
         HouseholdCheck()
+        SurveyDataFile()
+        UnionCounters()
     End Sub
 
     ' The code master rows and the five eras, as the menu program loads them.
@@ -182,6 +184,58 @@ Module Program
         Dim ok As Boolean = kj_DataChkCommon.SE_chkSetaiCU()
         Console.WriteLine("SE_chkSetaiCU {0}", ok)
         ShowFlags("se", kj_HFVariable_v09.kj_errmsg_info_se, kj_HFVariable_v09.kj_errmsg_item_info_se)
+    End Sub
+
+    ' One line of the survey data file: 50 header characters, then the detail; each field is
+    ' put at its position (1-based) in the part it belongs to.
+    Function SurveyLine(recordNo As String, deleted As Boolean, a21 As String) As String
+        Dim head As Char() = Space(50).ToCharArray
+        Dim detail As Char() = Space(418).ToCharArray
+        For Each field In {New Object() {head, 1, "2024"}, New Object() {head, 5, recordNo}, New Object() {head, 36, If(deleted, "1", "0")},
+                           New Object() {head, 38, "02"}, New Object() {head, 40, "00002000000"},
+                           New Object() {detail, 1, "13" & "201" & "01" & "1" & "000001" & "21111"}, New Object() {detail, 56, "0" & a21},
+                           New Object() {detail, 82, "     1000"}, New Object() {detail, 100, "        1000"}, New Object() {detail, 152, "     1000"},
+                           New Object() {detail, 195, "     1000"}, New Object() {detail, 213, "        1000"}, New Object() {detail, 265, "     1000"},
+                           New Object() {detail, 367, "02"}}
+            CStr(field(2)).ToCharArray.CopyTo(DirectCast(field(0), Char()), CInt(field(1)) - 1)
+        Next
+        Return New String(head) & New String(detail)
+    End Function
+
+    Sub SurveyDataFile()
+        Console.WriteLine("== survey data file ==")
+        Dim dir As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "kjHokensyaMenuv23.Example")
+        System.IO.Directory.CreateDirectory(dir)
+        kj_HFVariable_v09.kj_strIniValUserKbn = "1"
+        kj_HFVariable_v09.kj_strIniDatDir = dir
+        kj_HFVariable_v09.kj_strTargetCyosaDat = "cyosa.dat"
+        kj_HFVariable_v09.kj_strIniPgName = "kjHokensyaMenuv23.Example"
+        kj_HFVariable_v09.kj_strIniLogDir = dir
+        kj_HFVariable_v09.kj_strIniSysLog = "error.log"
+        Dim lines As String() = {SurveyLine("0000000001", False, "0"), SurveyLine("0000000002", False, "0"),
+                                 SurveyLine("0000000003", False, "1"), SurveyLine("0000000004", True, "0")}
+        System.IO.File.WriteAllLines(System.IO.Path.Combine(dir, "cyosa.dat"), lines, System.Text.Encoding.GetEncoding(932))
+
+        Dim ok As Boolean = kj_DataChkCommon.SE_All_Details_Get("0000000001")
+        Console.WriteLine("SE_All_Details_Get(""0000000001"") {0}  kept {1}", ok, UBound(kj_HFVariable_v09.kj_se_details_All_rec))
+        For i As Integer = 1 To UBound(kj_HFVariable_v09.kj_se_details_All_rec)
+            kj_HFVariable_v09.kj_se_details_rec = kj_HFVariable_v09.kj_se_details_All_rec(i)
+            ok = kj_DataChkCommon.SE_chkSetaiCU()
+            Console.WriteLine("  kept line {0}: A_21 [{1}]  SE_chkSetaiCU {2}  count {3}  kind {4}", i, New String(kj_HFVariable_v09.kj_se_details_rec.A_21),
+                              ok, kj_DataChkCommon.SE_getSetaiErrCnt(), kj_DataChkCommon.SE_getSetaiErrKind())
+            ShowFlags("se", kj_HFVariable_v09.kj_errmsg_info_se, kj_HFVariable_v09.kj_errmsg_item_info_se)
+        Next
+        ok = kj_DataChkCommon.SE_All_Details_Get("", "1,5")
+        Console.WriteLine("SE_All_Details_Get("""", ""1,5"") {0}  kept {1}", ok, UBound(kj_HFVariable_v09.kj_se_details_All_rec))
+    End Sub
+
+    Sub UnionCounters()
+        Console.WriteLine("== union error counters ==")
+        kj_HFVariable_v09.kj_errmsg_info_ki.Initialize(9)
+        kj_HFVariable_v09.kj_errmsg_info_ki.Err_num = 10
+        kj_HFVariable_v09.kj_errmsg_info_ki.Err_Renamed(2).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("2" & vbNullChar)
+        kj_HFVariable_v09.kj_errmsg_info_ki.Err_Renamed(7).Err_Flg = System.Text.Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
+        Console.WriteLine("KI_getKumiaiErrCnt {0}  KI_getKumiaiErrKind {1}", kj_DataChkCommon.KI_getKumiaiErrCnt(), kj_DataChkCommon.KI_getKumiaiErrKind())
     End Sub
 
 End Module
