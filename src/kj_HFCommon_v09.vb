@@ -35,7 +35,7 @@ Module kj_HFCommon_v09
         Dim intEraStart() As Integer = {0, 1868, 1912, 1926, 1989, 2019}
         Dim strDate As String = Trim(i_strDate)
 
-        If Len(strDate) <> 7 Or Not IsNumeric(strDate) Or strDate Like "*[!0-9]*" Then
+        If Len(strDate) <> 7 Or strDate Like "*[!0-9]*" Then
             Return 0
         End If
         If Left(strDate, 1) < "1" Or Left(strDate, 1) > "5" Or CInt(Mid(strDate, 4, 2)) > 12 Then
