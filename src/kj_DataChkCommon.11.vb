@@ -115,6 +115,7 @@ Partial Module kj_DataChkCommon
                 End If
 
                 'その他
+                work1 = 0
                 If IsNumeric(Trim(New String(kj_se_details_rec.E_43))) Then
                     work1 = CDec(Trim(New String(kj_se_details_rec.E_43)))
                 End If
@@ -126,6 +127,7 @@ Partial Module kj_DataChkCommon
                 End If
 
                 '特定療養
+                work1 = 0
                 If IsNumeric(Trim(New String(kj_se_details_rec.C_43))) Then
                     work1 = CDec(Trim(New String(kj_se_details_rec.C_43)))
                 End If
@@ -424,7 +426,7 @@ Partial Module kj_DataChkCommon
             'D17-12
             'D18-0
             '_v07 20130329↓
-            For kk = 0 To UBound(datacheck_se_errors.err_no_251) - 1
+            For kk = 0 To UBound(datacheck_se_errors.err_no_251)
                 datacheck_se_errors.err_no_251(kk) = "0"
             Next
 
@@ -454,7 +456,7 @@ Partial Module kj_DataChkCommon
             End If
 
             '_v07 20130329↓
-            For kk = 0 To UBound(datacheck_se_errors.err_no_252) - 1
+            For kk = 0 To UBound(datacheck_se_errors.err_no_252)
                 datacheck_se_errors.err_no_252(kk) = "0"
             Next
             If IsNumeric(Trim(New String(kj_se_details_rec.D_00))) Then

@@ -329,6 +329,7 @@ SE_All_Details_Get_Err:
                 Call kj_DispMsgBox()
             End If
         End If
+        If intFF <> 0 Then FileClose(intFF)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Function
 

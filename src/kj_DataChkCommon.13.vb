@@ -69,10 +69,10 @@ Partial Module kj_DataChkCommon
 		<VBFixedString(1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=2)> Public err_no_047 As String
 		<VBFixedString(1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=2)> Public err_no_048 As String
 		''' <summary>
-		''' This is the only array that Initialize sizes. Its marshaling attribute matches the other
-		''' one-character fields.
+		''' This is the only array that Initialize sizes, to 56 elements, and it is marshaled with
+		''' all 56.
 		''' </summary>
-		<VBFixedString(1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1)> Public err_no_049() As Char
+		<VBFixedString(1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=56)> Public err_no_049() As Char
 		''' <summary>
 		''' Call this before using err_no_049, and again whenever that array needs to be reset.
 		''' Calling it a second time drops whatever the array held.

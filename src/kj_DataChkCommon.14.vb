@@ -831,16 +831,16 @@ Partial Module kj_DataChkCommon
         ''' err_no_253 through err_no_257 are declared as Char arrays. A value is stored in them as
         ''' a one-element array, not as a String.
         ''' </summary>
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=1), VBFixedString(1)> _
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1), VBFixedString(1)> _
         Public err_no_253() As Char
 
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=1), VBFixedString(1)> _
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1), VBFixedString(1)> _
         Public err_no_254() As Char
 
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=1), VBFixedString(1)> _
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1), VBFixedString(1)> _
         Public err_no_255() As Char
 
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=1), VBFixedString(1)> _
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1), VBFixedString(1)> _
         Public err_no_256() As Char
 
         ''' <summary>
@@ -848,7 +848,7 @@ Partial Module kj_DataChkCommon
         ''' error number goes after this field, named err_no_258. Placing it anywhere else would
         ''' move the offsets of the flags that follow.
         ''' </summary>
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=1), VBFixedString(1)> _
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=1), VBFixedString(1)> _
         Public err_no_257() As Char
 
     End Structure

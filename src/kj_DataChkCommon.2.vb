@@ -46,19 +46,19 @@ Partial Module kj_DataChkCommon
             Case "2" '大正
                 Exit Function
             Case "3" '昭和
-                If (IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= 64)) Then
+                If (IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= 64)) Then
                 Else
                     Exit Function
                 End If
             Case "4" '平成
-                If (IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= 31)) Then
+                If (IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= 31)) Then
                 Else
                     Exit Function
                 End If
             Case "5" '令和
                 ' The Reiwa year may not exceed the configured fiscal year, so kj_strIniValNendoW
                 ' must convert to Short. With "6", years 1 to 6 pass.
-                If (IsNumeric(Trim(i_strYY)) And (1 <= CShort(Trim(i_strYY))) And (CShort(Trim(i_strYY)) <= CShort(kj_HFVariable_v09.kj_strIniValNendoW))) Then
+                If (IsNumeric(Trim(i_strYY)) AndAlso (1 <= CShort(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) <= CShort(kj_HFVariable_v09.kj_strIniValNendoW))) Then
                 Else
                     Exit Function
                 End If
@@ -66,25 +66,25 @@ Partial Module kj_DataChkCommon
 
         '月のチェックです。終わりは　[kj_ChkBirthSub = True]　で判断します
         '-----------------------------------------------------------------------------------------------------------------------------------
-		If ((i_strGengo = "1") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = 45)) Then '明治時代の最後の年
-			If (IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 7)) Then
+		If ((i_strGengo = "1") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = 45)) Then '明治時代の最後の年
+			If (IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 7)) Then
 			Else
 				Exit Function
 			End If
-		ElseIf ((i_strGengo = "3") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = 1)) Then '昭和時代１年のころ
-			If (IsNumeric(Trim(i_strMM)) And (CShort(Trim(i_strMM)) = 12)) Then
+		ElseIf ((i_strGengo = "3") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = 1)) Then '昭和時代１年のころ
+			If (IsNumeric(Trim(i_strMM)) AndAlso (CShort(Trim(i_strMM)) = 12)) Then
 			Else
 				Exit Function
 			End If
-		ElseIf ((i_strGengo = "3") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = 64)) Then '昭和時代の最後の年
-			If (IsNumeric(Trim(i_strMM)) And (CShort(Trim(i_strMM)) = 1)) Then
+		ElseIf ((i_strGengo = "3") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = 64)) Then '昭和時代の最後の年
+			If (IsNumeric(Trim(i_strMM)) AndAlso (CShort(Trim(i_strMM)) = 1)) Then
 			Else
 				Exit Function
 			End If
-		ElseIf ((i_strGengo = "4") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = CShort(kj_HFVariable_v09.kj_strIniValNendoW)) And (i_strGengo = kj_HFVariable_v09.kj_strIniValNengo)) Then '平成時代の今年
+		ElseIf ((i_strGengo = "4") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = CShort(kj_HFVariable_v09.kj_strIniValNendoW)) AndAlso (i_strGengo = kj_HFVariable_v09.kj_strIniValNengo)) Then '平成時代の今年
             ' This branch is reached only when the input era equals the configured era and the
             ' year equals the configured fiscal year. Months then run 1 to 9.
-            If (IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 9)) Then
+            If (IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 9)) Then
                 ' When the configured fiscal year is 31, the 1-to-9 month window shrinks to 1 to
                 ' 4. For example, Heisei 31 with month 5 fails.
                 If (CShort(kj_HFVariable_v09.kj_strIniValNendoW) = 31) Then
@@ -95,13 +95,13 @@ Partial Module kj_DataChkCommon
             Else
                 Exit Function
             End If
-		ElseIf ((i_strGengo = "4") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = 31)) Then '平成時代の最後の年
-            If (IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 4)) Then
+		ElseIf ((i_strGengo = "4") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = 31)) Then '平成時代の最後の年
+            If (IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 4)) Then
             Else
                 Exit Function
             End If
-		ElseIf ((i_strGengo = "5") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = 1)) Then '令和元年
-            If (IsNumeric(Trim(i_strMM)) And (5 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 12)) Then
+		ElseIf ((i_strGengo = "5") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = 1)) Then '令和元年
+            If (IsNumeric(Trim(i_strMM)) AndAlso (5 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 12)) Then
                 '令和元年は５月からだから４月でもダメ
                 If (CShort(kj_HFVariable_v09.kj_strIniValNendoW) = 1) Then
                     ' When the configured fiscal year is 1, Reiwa 1 accepts only months 5 to 9.
@@ -112,8 +112,8 @@ Partial Module kj_DataChkCommon
             Else
                 Exit Function
             End If
-		ElseIf ((i_strGengo = "5") And (IsNumeric(Trim(i_strYY))) And (CShort(Trim(i_strYY)) = CShort(kj_HFVariable_v09.kj_strIniValNendoW))) Then '令和時代の今年
-			If (IsNumeric(Trim(i_strMM)) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 9)) Then
+		ElseIf ((i_strGengo = "5") AndAlso (IsNumeric(Trim(i_strYY))) AndAlso (CShort(Trim(i_strYY)) = CShort(kj_HFVariable_v09.kj_strIniValNendoW))) Then '令和時代の今年
+			If (IsNumeric(Trim(i_strMM)) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 9)) Then
 			Else
 				Exit Function
 			End If
@@ -121,7 +121,7 @@ Partial Module kj_DataChkCommon
 
             ' Any other accepted era year takes any month from 1 to 12. The range check above runs
             ' first, so the year is already within bounds here.
-            If ((IsNumeric(Trim(i_strMM))) And (1 <= CShort(Trim(i_strMM))) And (CShort(Trim(i_strMM)) <= 12)) Then
+            If ((IsNumeric(Trim(i_strMM))) AndAlso (1 <= CShort(Trim(i_strMM))) AndAlso (CShort(Trim(i_strMM)) <= 12)) Then
             Else
                 Exit Function
             End If

@@ -18,8 +18,8 @@ Partial Module kj_DataChkCommon
 
 		' Validates one household record before it is first registered. Every check runs even
 		' after a failure, and each failure sets its err_no flag to "1", its Err_Flg and, for most
-		' checks, the Item_no codes of the fields involved. Any runtime error, such as a CDec or
-		' CShort on text that is not a number, jumps to PROC_ERR. That skips every later check,
+		' checks, the Item_no codes of the fields involved. Any runtime error, such as a CDec on
+		' a setting that is not a number, jumps to PROC_ERR. That skips every later check,
 		' but flags already set stay set.
 		On Error GoTo PROC_ERR
 
@@ -57,7 +57,7 @@ Partial Module kj_DataChkCommon
 
 
 			'郡市区
-			If (Len(.A_02) = 3) And ((300 > CShort(New String(.A_02))) Or (400 <= CShort(New String(.A_02)))) Then
+			If (Len(.A_02) = 3) AndAlso IsNumeric(New String(.A_02)) AndAlso ((300 > CShort(New String(.A_02))) Or (400 <= CShort(New String(.A_02)))) Then
 				datacheck_se_errors.err_no_002 = "0"
 			Else
 				datacheck_se_errors.err_no_002 = "1"
@@ -133,7 +133,7 @@ Partial Module kj_DataChkCommon
 			'高額療養費多数期間...療養費多数回数
 			If Trim(.A_13) = "" Then
 				datacheck_se_errors.err_no_009 = "0"
-			ElseIf (IsNumeric(Trim(.A_13))) And (0 <= CDec(Trim(.A_13))) And (CDec(Trim(.A_13)) <= CDec(kj_strIniValIryoFukaLast)) Then
+			ElseIf (IsNumeric(Trim(.A_13))) AndAlso (0 <= CDec(Trim(.A_13))) AndAlso (CDec(Trim(.A_13)) <= CDec(kj_strIniValIryoFukaLast)) Then
 				datacheck_se_errors.err_no_009 = "0"
 			Else
 				datacheck_se_errors.err_no_009 = "1"
@@ -179,7 +179,7 @@ Partial Module kj_DataChkCommon
 			'限度額認定証負担区分...高額療養費多数期間
 			If Trim(.A_18) = "" Then
 				datacheck_se_errors.err_no_012 = "0"
-			ElseIf (IsNumeric(Trim(.A_18))) And (0 <= CDec(Trim(.A_18))) And (CDec(Trim(.A_18)) <= CDec(kj_strIniValKokiFukaLast)) Then
+			ElseIf (IsNumeric(Trim(.A_18))) AndAlso (0 <= CDec(Trim(.A_18))) AndAlso (CDec(Trim(.A_18)) <= CDec(kj_strIniValKokiFukaLast)) Then
 				datacheck_se_errors.err_no_012 = "0"
 			Else
 				datacheck_se_errors.err_no_012 = "1"
@@ -203,9 +203,8 @@ Partial Module kj_DataChkCommon
 
 			'高額療養費多数期間...療養費多数月数...大小チェック
 			datacheck_se_errors.err_no_014 = "0"
-			' Unlike the similar check on A_13 and A_14, this only tests for non-blank, not
-			' numeric. Non-numeric A_18 or A_19 text reaches CDec and goes to PROC_ERR.
-			If (Trim(.A_18) <> "") And (Trim(.A_19) <> "") Then
+			' Like the check on A_13 and A_14, it runs only when both are numeric.
+			If (IsNumeric(Trim(.A_18))) And (IsNumeric(Trim(.A_19))) Then
 				If (0 < CDec(Trim(.A_18))) Then
 					If (0 <= CDec(Trim(.A_19))) And (CDec(Trim(.A_18)) >= CDec(Trim(.A_19))) Then
 					Else
@@ -221,7 +220,7 @@ Partial Module kj_DataChkCommon
 			'介護保険証負担区分...介護期間
 			datacheck_se_errors.err_no_015 = "0"
 			If (Trim(.A_15) = "") Then
-			ElseIf (IsNumeric(Trim(.A_15))) And (0 <= CDec(Trim(.A_15))) And (CDec(Trim(.A_15)) <= CDec(kj_strIniValKaigoFukaLast)) Then
+			ElseIf (IsNumeric(Trim(.A_15))) AndAlso (0 <= CDec(Trim(.A_15))) AndAlso (CDec(Trim(.A_15)) <= CDec(kj_strIniValKaigoFukaLast)) Then
 			Else
 				datacheck_se_errors.err_no_015 = "1"
 				kj_errmsg_item_info_se.Item(15, 0).Item_no = System.Text.Encoding.GetEncoding(932).GetBytes(("A15" & vbNullChar).PadRight(8, vbNullChar))
@@ -283,10 +282,9 @@ Partial Module kj_DataChkCommon
 
 			'当月実日数
 			datacheck_se_errors.err_no_020 = "0"
-			' A blank amount passes. Non-numeric text ends in PROC_ERR through the CDec on the
-			' ElseIf line, so only negative numbers reach the Else branch.
+			' A blank amount passes. Non-numeric text and negative numbers reach the Else branch.
 			If Trim(.B_41) = "" Then
-			ElseIf (IsNumeric(Trim(.B_41))) And (0 <= CDec(Trim(.B_41))) Then
+			ElseIf (IsNumeric(Trim(.B_41))) AndAlso (0 <= CDec(Trim(.B_41))) Then
 			Else
 				datacheck_se_errors.err_no_020 = "1"
 
@@ -299,7 +297,7 @@ Partial Module kj_DataChkCommon
 			'国保請求額
 			datacheck_se_errors.err_no_022 = "0"
 			If Trim(.B_42) = "" Then
-			ElseIf (IsNumeric(Trim(.B_42))) And (0 <= CDec(Trim(.B_42))) Then
+			ElseIf (IsNumeric(Trim(.B_42))) AndAlso (0 <= CDec(Trim(.B_42))) Then
 			Else
 				datacheck_se_errors.err_no_022 = "1"
 
@@ -310,7 +308,7 @@ Partial Module kj_DataChkCommon
 			'合
 			datacheck_se_errors.err_no_024 = "0"
 			If Trim(.B_43) = "" Then
-			ElseIf (IsNumeric(Trim(.B_43))) And (0 <= CDec(Trim(.B_43))) Then
+			ElseIf (IsNumeric(Trim(.B_43))) AndAlso (0 <= CDec(Trim(.B_43))) Then
 			Else
 				datacheck_se_errors.err_no_024 = "1"
 
@@ -321,7 +319,7 @@ Partial Module kj_DataChkCommon
 			'他法請求額
 			datacheck_se_errors.err_no_026 = "0"
 			If Trim(.B_44) = "" Then
-			ElseIf (IsNumeric(Trim(.B_44))) And (0 <= CDec(Trim(.B_44))) Then
+			ElseIf (IsNumeric(Trim(.B_44))) AndAlso (0 <= CDec(Trim(.B_44))) Then
 			Else
 				datacheck_se_errors.err_no_026 = "1"
 
@@ -332,7 +330,7 @@ Partial Module kj_DataChkCommon
 			'国保負担額
 			datacheck_se_errors.err_no_028 = "0"
 			If Trim(.B_46) = "" Then
-			ElseIf (IsNumeric(Trim(.B_46))) And (0 <= CDec(Trim(.B_46))) Then
+			ElseIf (IsNumeric(Trim(.B_46))) AndAlso (0 <= CDec(Trim(.B_46))) Then
 			Else
 				datacheck_se_errors.err_no_028 = "1"
 
@@ -343,7 +341,7 @@ Partial Module kj_DataChkCommon
 			'国負
 			datacheck_se_errors.err_no_029 = "0"
 			If Trim(.B_51) = "" Then
-			ElseIf (IsNumeric(Trim(.B_51))) And (0 <= CDec(Trim(.B_51))) Then
+			ElseIf (IsNumeric(Trim(.B_51))) AndAlso (0 <= CDec(Trim(.B_51))) Then
 			Else
 				datacheck_se_errors.err_no_029 = "1"
 
@@ -354,7 +352,7 @@ Partial Module kj_DataChkCommon
 			'総合事業請求額
 			datacheck_se_errors.err_no_030 = "0"
 			If Trim(.B_47) = "" Then
-			ElseIf (IsNumeric(Trim(.B_47))) And (0 <= CDec(Trim(.B_47))) Then
+			ElseIf (IsNumeric(Trim(.B_47))) AndAlso (0 <= CDec(Trim(.B_47))) Then
 			Else
 				datacheck_se_errors.err_no_030 = "1"
 
@@ -365,7 +363,7 @@ Partial Module kj_DataChkCommon
 			'全額自己負担額
 			datacheck_se_errors.err_no_032 = "0"
 			If Trim(.B_48) = "" Then
-			ElseIf (IsNumeric(Trim(.B_48))) And (0 <= CDec(Trim(.B_48))) Then
+			ElseIf (IsNumeric(Trim(.B_48))) AndAlso (0 <= CDec(Trim(.B_48))) Then
 			Else
 				datacheck_se_errors.err_no_032 = "1"
 
@@ -376,7 +374,7 @@ Partial Module kj_DataChkCommon
 			'法別番号41と42を除く合計
 			datacheck_se_errors.err_no_034 = "0"
 			If Trim(.B_49) = "" Then
-			ElseIf (IsNumeric(Trim(.B_49))) And (0 <= CDec(Trim(.B_49))) Then
+			ElseIf (IsNumeric(Trim(.B_49))) AndAlso (0 <= CDec(Trim(.B_49))) Then
 			Else
 				datacheck_se_errors.err_no_034 = "1"
 
@@ -387,7 +385,7 @@ Partial Module kj_DataChkCommon
 			'療養費支給額
 			datacheck_se_errors.err_no_036 = "0"
 			If Trim(.B_50) = "" Then
-			ElseIf (IsNumeric(Trim(.B_50))) And (0 <= CDec(Trim(.B_50))) Then
+			ElseIf (IsNumeric(Trim(.B_50))) AndAlso (0 <= CDec(Trim(.B_50))) Then
 			Else
 				datacheck_se_errors.err_no_036 = "1"
 
@@ -509,7 +507,7 @@ Partial Module kj_DataChkCommon
 			'当月実日数
 			datacheck_se_errors.err_no_056 = "0"
 			If Trim(.E_41) = "" Then
-			ElseIf (IsNumeric(Trim(.E_41))) And (0 <= CDec(Trim(.E_41))) Then
+			ElseIf (IsNumeric(Trim(.E_41))) AndAlso (0 <= CDec(Trim(.E_41))) Then
 			Else
 				datacheck_se_errors.err_no_056 = "1"
 
@@ -520,7 +518,7 @@ Partial Module kj_DataChkCommon
 			'国保請求額
 			datacheck_se_errors.err_no_058 = "0"
 			If Trim(.E_42) = "" Then
-			ElseIf (IsNumeric(Trim(.E_42))) And (0 <= CDec(Trim(.E_42))) Then
+			ElseIf (IsNumeric(Trim(.E_42))) AndAlso (0 <= CDec(Trim(.E_42))) Then
 			Else
 				datacheck_se_errors.err_no_058 = "1"
 
@@ -531,7 +529,7 @@ Partial Module kj_DataChkCommon
 			'合
 			datacheck_se_errors.err_no_060 = "0"
 			If Trim(.E_43) = "" Then
-			ElseIf (IsNumeric(Trim(.E_43))) And (0 <= CDec(Trim(.E_43))) Then
+			ElseIf (IsNumeric(Trim(.E_43))) AndAlso (0 <= CDec(Trim(.E_43))) Then
 			Else
 				datacheck_se_errors.err_no_060 = "1"
 
@@ -542,7 +540,7 @@ Partial Module kj_DataChkCommon
 			'他法請求額
 			datacheck_se_errors.err_no_062 = "0"
 			If Trim(.E_44) = "" Then
-			ElseIf (IsNumeric(Trim(.E_44))) And (0 <= CDec(Trim(.E_44))) Then
+			ElseIf (IsNumeric(Trim(.E_44))) AndAlso (0 <= CDec(Trim(.E_44))) Then
 			Else
 				datacheck_se_errors.err_no_062 = "1"
 
@@ -553,7 +551,7 @@ Partial Module kj_DataChkCommon
 			'国保負担額
 			datacheck_se_errors.err_no_064 = "0"
 			If Trim(.E_46) = "" Then
-			ElseIf (IsNumeric(Trim(.E_46))) And (0 <= CDec(Trim(.E_46))) Then
+			ElseIf (IsNumeric(Trim(.E_46))) AndAlso (0 <= CDec(Trim(.E_46))) Then
 			Else
 				datacheck_se_errors.err_no_064 = "1"
 
@@ -564,7 +562,7 @@ Partial Module kj_DataChkCommon
 			'総合事業請求額
 			datacheck_se_errors.err_no_065 = "0"
 			If Trim(.E_50) = "" Then
-			ElseIf (IsNumeric(Trim(.E_50))) And (0 <= CDec(Trim(.E_50))) Then
+			ElseIf (IsNumeric(Trim(.E_50))) AndAlso (0 <= CDec(Trim(.E_50))) Then
 			Else
 				datacheck_se_errors.err_no_065 = "1"
 
@@ -575,7 +573,7 @@ Partial Module kj_DataChkCommon
 			'全額自己負担額
 			datacheck_se_errors.err_no_066 = "0"
 			If Trim(.E_47) = "" Then
-			ElseIf (IsNumeric(Trim(.E_47))) And (0 <= CDec(Trim(.E_47))) Then
+			ElseIf (IsNumeric(Trim(.E_47))) AndAlso (0 <= CDec(Trim(.E_47))) Then
 			Else
 				datacheck_se_errors.err_no_066 = "1"
 
@@ -586,7 +584,7 @@ Partial Module kj_DataChkCommon
 			'療養費支給額
 			datacheck_se_errors.err_no_068 = "0"
 			If Trim(.E_48) = "" Then
-			ElseIf (IsNumeric(Trim(.E_48))) And (0 <= CDec(Trim(.E_48))) Then
+			ElseIf (IsNumeric(Trim(.E_48))) AndAlso (0 <= CDec(Trim(.E_48))) Then
 			Else
 				datacheck_se_errors.err_no_068 = "1"
 
@@ -597,7 +595,7 @@ Partial Module kj_DataChkCommon
 			'法別番号41と42を除く合計
 			datacheck_se_errors.err_no_070 = "0"
 			If Trim(.E_49) = "" Then
-			ElseIf (IsNumeric(Trim(.E_49))) And (0 <= CDec(Trim(.E_49))) Then
+			ElseIf (IsNumeric(Trim(.E_49))) AndAlso (0 <= CDec(Trim(.E_49))) Then
 			Else
 				datacheck_se_errors.err_no_070 = "1"
 

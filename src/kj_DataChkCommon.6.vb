@@ -31,7 +31,7 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.err_no_089 = "0"
             ' A blank field passes; only a non-numeric or negative value fails.
             If Trim(.C_41) = "" Then
-            ElseIf (IsNumeric(Trim(.C_41))) And (0 <= CDec(Trim(.C_41))) Then
+            ElseIf (IsNumeric(Trim(.C_41))) AndAlso (0 <= CDec(Trim(.C_41))) Then
             Else
                 datacheck_se_errors.err_no_089 = "1"
                 ' Only element 0 of Err_Flg is written, with the error kind configured for the
@@ -41,8 +41,9 @@ Partial Module kj_DataChkCommon
             End If
 
             '世帯員２の軽減・特例控除額
+            datacheck_se_errors.err_no_091 = "0"
             If Trim(.C_42) = "" Then
-            ElseIf (IsNumeric(Trim(.C_42))) And (0 <= CDec(Trim(.C_42))) Then
+            ElseIf (IsNumeric(Trim(.C_42))) AndAlso (0 <= CDec(Trim(.C_42))) Then
             Else
                 datacheck_se_errors.err_no_091 = "1"
                 kj_errmsg_info_se.Err_Renamed(91).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(91).Err_Knd(kj_strIniUserType)
@@ -52,7 +53,7 @@ Partial Module kj_DataChkCommon
             '世帯員３の軽減・特例控除額
             datacheck_se_errors.err_no_093 = "0"
             If Trim(.C_43) = "" Then
-            ElseIf (IsNumeric(Trim(.C_43))) And (0 <= CDec(Trim(.C_43))) Then
+            ElseIf (IsNumeric(Trim(.C_43))) AndAlso (0 <= CDec(Trim(.C_43))) Then
             Else
                 datacheck_se_errors.err_no_093 = "1"
                 kj_errmsg_info_se.Err_Renamed(93).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(93).Err_Knd(kj_strIniUserType)
@@ -62,7 +63,7 @@ Partial Module kj_DataChkCommon
             '世帯員４の軽減・特例控除額
             datacheck_se_errors.err_no_095 = "0"
             If Trim(.C_44) = "" Then
-            ElseIf (IsNumeric(Trim(.C_44))) And (0 <= CDec(Trim(.C_44))) Then
+            ElseIf (IsNumeric(Trim(.C_44))) AndAlso (0 <= CDec(Trim(.C_44))) Then
             Else
                 datacheck_se_errors.err_no_095 = "1"
                 kj_errmsg_info_se.Err_Renamed(95).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(95).Err_Knd(kj_strIniUserType)
@@ -72,7 +73,7 @@ Partial Module kj_DataChkCommon
             '世帯員１の分離所得	
             datacheck_se_errors.err_no_097 = "0"
             If Trim(.C_46) = "" Then
-            ElseIf (IsNumeric(Trim(.C_46))) And (0 <= CDec(Trim(.C_46))) Then
+            ElseIf (IsNumeric(Trim(.C_46))) AndAlso (0 <= CDec(Trim(.C_46))) Then
             Else
                 datacheck_se_errors.err_no_097 = "1"
                 kj_errmsg_info_se.Err_Renamed(97).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(97).Err_Knd(kj_strIniUserType)
@@ -82,7 +83,7 @@ Partial Module kj_DataChkCommon
             '世帯員２の分離所得
             datacheck_se_errors.err_no_099 = "0"
             If Trim(.C_47) = "" Then
-            ElseIf (IsNumeric(Trim(.C_47))) And (0 <= CDec(Trim(.C_47))) Then
+            ElseIf (IsNumeric(Trim(.C_47))) AndAlso (0 <= CDec(Trim(.C_47))) Then
             Else
                 datacheck_se_errors.err_no_099 = "1"
                 kj_errmsg_info_se.Err_Renamed(99).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(99).Err_Knd(kj_strIniUserType)
@@ -95,7 +96,7 @@ Partial Module kj_DataChkCommon
             '世帯員２の分離所得に対する国保税
             datacheck_se_errors.err_no_101 = "0"
             If Trim(.C_48) = "" Then
-            ElseIf (IsNumeric(Trim(.C_48))) And (0 <= CDec(Trim(.C_48))) Then
+            ElseIf (IsNumeric(Trim(.C_48))) AndAlso (0 <= CDec(Trim(.C_48))) Then
             Else
                 datacheck_se_errors.err_no_101 = "1"
                 kj_errmsg_info_se.Err_Renamed(101).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(101).Err_Knd(kj_strIniUserType)
@@ -105,7 +106,7 @@ Partial Module kj_DataChkCommon
             '介護給付分所得割額	
             datacheck_se_errors.err_no_103 = "0"
             If Trim(.C_49) = "" Then
-            ElseIf (IsNumeric(Trim(.C_49))) And (0 <= CDec(Trim(.C_49))) Then
+            ElseIf (IsNumeric(Trim(.C_49))) AndAlso (0 <= CDec(Trim(.C_49))) Then
             Else
                 datacheck_se_errors.err_no_103 = "1"
                 kj_errmsg_info_se.Err_Renamed(103).Err_Flg(0) = kj_errmsg_info_se.Err_Renamed(103).Err_Knd(kj_strIniUserType)

@@ -530,10 +530,9 @@ Partial Module kj_DataChkCommon
                 For w_wId = 0 To CShort(Trim(String.Concat(.D_00))) - 1
                     If (String.Concat(kj_se_private_rec(w_wId).D_02) = "2") Then
                         w_dCmn1 = ""
-                        ' The reference date is the previous month: characters 5-6 of
-                        ' kj_strIniValUsedYear minus 1, reformatted to two digits. For example,
-                        ' "07" becomes "06". The day is still 30.
-                        w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
+                        ' The reference date is day 30 of the month before kj_strIniValUsedYear:
+                        ' "07" gives "06", and "01" gives "12" of the year before.
+                        w_dCmn2 = kj_GetZengetsuKijun()
                         If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
                             If CStr(w_dCmn1) = "?" Then
                             Else
@@ -564,7 +563,7 @@ Partial Module kj_DataChkCommon
                 For w_wId = 0 To CShort(Trim(String.Concat(.D_00))) - 1
                     If (String.Concat(kj_se_private_rec(w_wId).D_02) = "3") Then
                         w_dCmn1 = ""
-                        w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
+                        w_dCmn2 = kj_GetZengetsuKijun()
                         If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
                             If CStr(w_dCmn1) = "?" Then
                             Else
@@ -1079,7 +1078,7 @@ Partial Module kj_DataChkCommon
             If "2" <= String.Concat(.A_08) And String.Concat(.A_08) <= "8" Then  '給付区分コード
                 w_dCmn = 0
                 If IsNumeric(Trim(String.Concat(.E_46))) Or
-                   (w_Cmn1 >= 0 And Not IsNumeric(Trim(String.Concat(.E_46)))) Then
+                   (w_Cmn3 >= 0 And Not IsNumeric(Trim(String.Concat(.E_46)))) Then
                     If IsNumeric(Trim(String.Concat(.E_46))) Then
                         w_dCmn = Trim(String.Concat(.E_46))
                     End If
@@ -1136,7 +1135,7 @@ Partial Module kj_DataChkCommon
             If "2" <= String.Concat(.A_08) And String.Concat(.A_08) <= "8" Then   '給付区分コード
                 w_dCmn = 0
                 If IsNumeric(Trim(String.Concat(.C_46))) Or
-                   (w_Cmn1 >= 0 And Not IsNumeric(Trim(String.Concat(.C_46)))) Then
+                   (w_Cmn3 >= 0 And Not IsNumeric(Trim(String.Concat(.C_46)))) Then
                     If IsNumeric(Trim(String.Concat(.C_46))) Then
                         w_dCmn = Trim(String.Concat(.C_46))
                     End If
@@ -1569,8 +1568,8 @@ Partial Module kj_DataChkCommon
                                                     End If
                                                 End If
 
+                                                Exit For
                                             End If
-                                            Exit For
                                         End If
 
                                     End If
@@ -1877,7 +1876,7 @@ Partial Module kj_DataChkCommon
                     w_sCmn = String.Concat(.D_05) & "01"
                     ' Uses the previous month as reference, the same way as the 55-64 and
                     ' 65-and-over checks.
-                    w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
+                    w_sKijun = kj_GetZengetsuKijun()
                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
                         ' Ages under 75 pass for D02 1 to 3, and ages up to 110 pass for "4". Any
                         ' other D02 fails whenever the age is known.
@@ -1906,7 +1905,7 @@ Partial Module kj_DataChkCommon
                 For w_wId = 1 To (CShort(Trim(String.Concat(.D_00)))) - 1
                     w_dCmn1 = ""
                     w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"
-                    w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(CStr(CDbl(Mid(kj_strIniValUsedYear, 5, 2)) - 1), "00") & "30"
+                    w_sKijun = kj_GetZengetsuKijun()
                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
                         If CStr(w_dCmn1) = "?" Then
                         Else
@@ -1926,7 +1925,7 @@ Partial Module kj_DataChkCommon
             '----------------------------------------------------------------------------------
             'D06 コードチェック
             '----------------------------------------------------------------------------------
-            For w_wId = 0 To UBound(datacheck_se_errors.err_no_193) - 1
+            For w_wId = 0 To UBound(datacheck_se_errors.err_no_193)
                 datacheck_se_errors.err_no_193(w_wId) = "0"
             Next
 
@@ -1946,7 +1945,7 @@ Partial Module kj_DataChkCommon
             '----------------------------------------------------------------------------------
             'D08 D06が4の場合、D08が０より大きいこと　警告
             '----------------------------------------------------------------------------------
-            For w_wId = 0 To UBound(datacheck_se_errors.err_no_194) - 1
+            For w_wId = 0 To UBound(datacheck_se_errors.err_no_194)
                 datacheck_se_errors.err_no_194(w_wId) = "0"
             Next
 
@@ -1978,7 +1977,7 @@ Partial Module kj_DataChkCommon
             '----------------------------------------------------------------------------------
             'D02 被保険者区分コードが正しい者はD06が正しいこと
             '----------------------------------------------------------------------------------
-            For w_wId = 0 To UBound(datacheck_se_errors.err_no_195) - 1
+            For w_wId = 0 To UBound(datacheck_se_errors.err_no_195)
                 datacheck_se_errors.err_no_195(w_wId) = "0"
             Next
 
@@ -2011,6 +2010,19 @@ Err_chkSetaiThird:                                          ' エラー処理
         datacheck_se_errors.err_no_000 = "1".ToCharArray
         kj_errmsg_info_se.Err_Renamed(0).Err_Flg = Encoding.GetEncoding(932).GetBytes("1" & vbNullChar)
         SE_chkSetaiThird = False
+    End Function
+
+    '---------------------------------------------------------------------------
+    ' 前月末の基準日（和暦 GYYMM30）。処理月が１月なら前年の１２月
+    '---------------------------------------------------------------------------
+    Private Function kj_GetZengetsuKijun() As String
+        Dim intYear As Integer = CInt(kj_strIniValNendoW)
+        Dim intMonth As Integer = CInt(Mid(kj_strIniValUsedYear, 5, 2)) - 1
+        If intMonth = 0 Then
+            intYear = intYear - 1
+            intMonth = 12
+        End If
+        Return kj_strIniValNengo & VB6.Format(intYear, "00") & VB6.Format(intMonth, "00") & "30"
     End Function
 
 End Module

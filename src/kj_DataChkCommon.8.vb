@@ -275,7 +275,7 @@ Partial Module kj_DataChkCommon
                 End If
             End If
 
-            For i = 0 To UBound(datacheck_se_errors.err_no_225) - 1
+            For i = 0 To UBound(datacheck_se_errors.err_no_225)
                 datacheck_se_errors.err_no_225(i) = "0"
             Next i
 

@@ -446,21 +446,21 @@ Partial Module kj_DataChkCommon
             Select Case i_strGengo
                 Case "1"
                     '-- 明治の判定
-                    If IsNumeric(Trim(i_strYY)) And 1 <= CShort(Trim(i_strYY)) And CShort(Trim(i_strYY)) <= 45 Then
+                    If IsNumeric(Trim(i_strYY)) AndAlso 1 <= CShort(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) <= 45 Then
                         '-- 年はOK
                     Else
                         GoTo kj_ChkBirth_E
                     End If
                 Case "2"
                     '-- 大正の判定
-                    If IsNumeric(Trim(i_strYY)) And 1 <= CShort(Trim(i_strYY)) And CShort(Trim(i_strYY)) <= 15 Then
+                    If IsNumeric(Trim(i_strYY)) AndAlso 1 <= CShort(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) <= 15 Then
                         '-- 年はOK
                     Else
                         GoTo kj_ChkBirth_E
                     End If
                 Case "3"
                     '-- 昭和の判定
-                    If IsNumeric(Trim(i_strYY)) And 1 <= CShort(Trim(i_strYY)) And CShort(Trim(i_strYY)) <= 64 Then
+                    If IsNumeric(Trim(i_strYY)) AndAlso 1 <= CShort(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) <= 64 Then
                         '-- 年はOK
                     Else
                         GoTo kj_ChkBirth_E
@@ -468,7 +468,7 @@ Partial Module kj_DataChkCommon
                 Case "4"
                     '-- 平成の判定
 
-                    If IsNumeric(Trim(i_strYY)) And 1 <= CShort(Trim(i_strYY)) And CShort(Trim(i_strYY)) <= 31 Then
+                    If IsNumeric(Trim(i_strYY)) AndAlso 1 <= CShort(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) <= 31 Then
                         '-- 年はOK
                     Else
                         GoTo kj_ChkBirth_E
@@ -477,7 +477,7 @@ Partial Module kj_DataChkCommon
                 ' to 3 pass and 4 fails.
                 Case "5"
                     '2018.10.29 【追加】生年月日入力拡張　START
-                    If IsNumeric(Trim(i_strYY)) And 1 <= CShort(Trim(i_strYY)) And CShort(Trim(i_strYY)) <= CShort(kj_strIniValNendoW) Then
+                    If IsNumeric(Trim(i_strYY)) AndAlso 1 <= CShort(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) <= CShort(kj_strIniValNendoW) Then
                         '-- 年はOK
                     Else
                         GoTo kj_ChkBirth_E
@@ -488,46 +488,46 @@ Partial Module kj_DataChkCommon
             ' The year is already in range at this point. From here on, only the first and last
             ' years of an era narrow the months. Branch order matters, because the first matching
             ' ElseIf wins. Era 1 year 45 allows months 1–7.
-            If i_strGengo = "1" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 45 Then
+            If i_strGengo = "1" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 45 Then
 
-                If IsNumeric(Trim(i_strMM)) And 1 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 7 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 1 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 7 Then
 
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
-            ElseIf i_strGengo = "1" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 1 Then
+            ElseIf i_strGengo = "1" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 1 Then
                 ' Era 1 year 1 allows months 9–12.
-                If IsNumeric(Trim(i_strMM)) And 9 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 12 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 9 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 12 Then
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
-            ElseIf i_strGengo = "2" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 1 Then
+            ElseIf i_strGengo = "2" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 1 Then
                 ' Era 2 year 1 allows months 7–12.
-                If IsNumeric(Trim(i_strMM)) And 7 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 12 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 7 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 12 Then
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
-            ElseIf i_strGengo = "3" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 1 Then
+            ElseIf i_strGengo = "3" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 1 Then
                 ' Era 3 year 1 allows only month 12.
-                If IsNumeric(Trim(i_strMM)) And CShort(Trim(i_strMM)) = 12 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) = 12 Then
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
-            ElseIf i_strGengo = "3" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 64 Then
+            ElseIf i_strGengo = "3" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 64 Then
                 ' Era 3 year 64 allows only month 1.
-                If IsNumeric(Trim(i_strMM)) And CShort(Trim(i_strMM)) = 1 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) = 1 Then
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
                 '-- Case 平成で入力年が今年度(31年4月現在) And 入力年であったら
-            ElseIf i_strGengo = "4" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW) And i_strGengo = kj_strIniValNengo Then
+            ElseIf i_strGengo = "4" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW) AndAlso i_strGengo = kj_strIniValNengo Then
                 '-- 月を判定する。
-                If IsNumeric(Trim(i_strMM)) And 1 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 9 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 1 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 9 Then
                     '-- 今年度が31年度で入力年月が31年4月の場合月は入れられない
                     If CShort(kj_strIniValNendoW) = 31 Then
                         ' This branch is taken for era 4 when the year equals kj_strIniValNendoW
@@ -545,19 +545,19 @@ Partial Module kj_DataChkCommon
                     GoTo kj_ChkBirth_E
                 End If
 
-            ElseIf i_strGengo = "4" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 31 Then
+            ElseIf i_strGengo = "4" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 31 Then
                 ' Era 4 year 31 reaches this branch only when the current-year branch above did
                 ' not apply. Here months 1–4 pass.
-                If IsNumeric(Trim(i_strMM)) And 1 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 4 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 1 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 4 Then
                     '-- 月はOK
                 Else
                     GoTo kj_ChkBirth_E
                 End If
                 '2018.10.29 【追加】生年月日入力拡張　START
-            ElseIf i_strGengo = "5" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = 1 Then
+            ElseIf i_strGengo = "5" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = 1 Then
                 ' Era 5 year 1 allows months 5–12. If kj_strIniValNendoW is "1", the limit becomes
                 ' 5–9, so 1/10 fails.
-                If IsNumeric(Trim(i_strMM)) And 5 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 12 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 5 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 12 Then
                     If CShort(kj_strIniValNendoW) = 1 Then
                         '-- 月を判定する。 今年度が１年度で入力年月が１年となりの場合月は入れられない
                         If CShort(Trim(i_strMM)) <= 9 Then
@@ -571,10 +571,10 @@ Partial Module kj_DataChkCommon
                     GoTo kj_ChkBirth_E
                 End If
                 '2018.10.29 【追加】生年月日入力拡張　END
-            ElseIf i_strGengo = "5" And IsNumeric(Trim(i_strYY)) And CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW) Then
+            ElseIf i_strGengo = "5" AndAlso IsNumeric(Trim(i_strYY)) AndAlso CShort(Trim(i_strYY)) = CShort(kj_strIniValNendoW) Then
                 ' Used for era 5 when the year equals kj_strIniValNendoW and is not 1, since year
                 ' 1 was taken above. Months 1–9 pass. With "3", 3/9 passes and 3/10 fails.
-                If IsNumeric(Trim(i_strMM)) And 1 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 9 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 1 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 9 Then
 
                     '-- 今年度が1年度で入力年月が1年となりの場合月は入れられない
 
@@ -584,7 +584,7 @@ Partial Module kj_DataChkCommon
 
             Else
                 ' Every other era and year accepts months 1–12.
-                If IsNumeric(Trim(i_strMM)) And 1 <= CShort(Trim(i_strMM)) And CShort(Trim(i_strMM)) <= 12 Then
+                If IsNumeric(Trim(i_strMM)) AndAlso 1 <= CShort(Trim(i_strMM)) AndAlso CShort(Trim(i_strMM)) <= 12 Then
                 Else
                     GoTo kj_ChkBirth_E
                 End If

@@ -89,6 +89,15 @@ Public Class BirthAndPeriodTests
     End Sub
 
     <Fact>
+    Public Sub ABlankOrNonNumericYearOrMonthFails()
+        LoadSettings("6", "5")
+        For Each c In From e In {"3  6", "3 ab 6", "4 10 ", "4 10 x", "5 1 ", "5 6 x"} Select e.Split(" "c)
+            Assert.False(Birth(c(0), c(1), c(2)), String.Join("/", c))
+            Assert.False(BirthSub(c(0), c(1), c(2)), String.Join("/", c) & " sub")
+        Next
+    End Sub
+
+    <Fact>
     Public Sub APeriodWithAFullStopFails()
         Assert.True(kj_DataChkCommon.kj_ChkPeriod("202404"))
         Assert.False(kj_DataChkCommon.kj_ChkPeriod("2024.04"))

@@ -58,6 +58,40 @@ Public Class HouseholdCheckTests
     End Sub
 
     <Fact>
+    Public Sub NonNumericFieldsAreFlaggedAndTheLaterChecksStillRun()
+        LoadHousehold("A_02=ABC A_13=X A_18=X A_19=Y A_15=X B_41=X C_41=X C_42=-1")
+        Assert.False(kj_DataChkCommon.SE_chkSetaiCU())
+        Assert.Equal("0", New String(kj_DataChkCommon.datacheck_se_errors.err_no_000))
+        For Each row In {2, 9, 12, 15, 20, 89, 91}
+            Assert.Equal("1", Flag(kj_errmsg_info_se, row))
+        Next
+        Assert.Equal("0", Flag(kj_errmsg_info_se, 14))
+        Assert.Equal("1", New String(kj_DataChkCommon.datacheck_se_errors.err_no_091))
+
+        ' A valid deduction for member 2 clears the flag of the record before.
+        LoadHousehold("C_42=5")
+        kj_DataChkCommon.SE_chkSetaiCU()
+        Assert.Equal("0", New String(kj_DataChkCommon.datacheck_se_errors.err_no_091))
+    End Sub
+
+    <Fact>
+    Public Sub EachCopaymentGroupSumsOnlyItsOwnAmounts()
+        ' The later groups have a blank first amount: 100 x 0.7 = 70 matches their paid amount.
+        LoadHousehold("A_08=7 B_43=1000 B_44=0 B_46=700 E_43= E_44=100 E_46=70 C_43= C_44=100 C_46=70")
+        kj_DataChkCommon.SE_chkSetaiCU()
+        Assert.Equal("0", New String(kj_DataChkCommon.datacheck_se_errors.err_no_244))
+        Assert.Equal("0", Flag(kj_errmsg_info_se, 572))
+    End Sub
+
+    <Fact>
+    Public Sub CareIncomeIsRequiredWhenAnyMemberAged40To64IsOfClass1To3()
+        ' Member 0 is 49 but of class 9; member 1 is 49 and of class 1, so C45 must be positive.
+        LoadHousehold(member0:="D_05=35004 D_02=9", member1:="D_05=35004 D_02=1")
+        Assert.False(kj_DataChkCommon.SE_chkSetaiCU())
+        Assert.Equal("1", Flag(kj_errmsg_info_se, 428))
+    End Sub
+
+    <Fact>
     Public Sub ARuntimeErrorMarksRowZero()
         ' 20 members run past the 13 member records.
         LoadHousehold("D_00=20")
