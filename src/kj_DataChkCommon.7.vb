@@ -331,7 +331,7 @@ Partial Module kj_DataChkCommon
             With kj_se_private_rec(0)
 
                 ' Applies only when member 0 has relationship "0".
-                If CStr(String.Concat(.D_03)) = "0" Then
+                If String.Concat(.D_03) = "0" Then
 
                     ' D_05 holds only era, year and month, so "01" is appended as the day. The age
                     ' is taken as of day 30 of the month in characters 5-6 of
@@ -344,7 +344,7 @@ Partial Module kj_DataChkCommon
                         ' left out of the check. The "?" test must stay before any CShort or CDbl
                         ' of the age, because converting "?" raises and sends control to the error
                         ' handler.
-                        If CStr(w_dCmn1) = "?" Then
+                        If w_dCmn1 = "?" Then
 
                         Else
 
@@ -391,7 +391,7 @@ Partial Module kj_DataChkCommon
                     w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"        '基準日
                     If kj_GetAge(w_sCmn, w_dCmn2, w_dCmn1) Then
 
-                        If CStr(w_dCmn1) = "?" Then
+                        If w_dCmn1 = "?" Then
 
                         Else
 
@@ -427,7 +427,7 @@ Partial Module kj_DataChkCommon
                         w_sCmn = String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01")
                         w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"      '基準日
                         If kj_GetAge(w_sCmn, w_dCmn2, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
 
                             Else
                                 If CShort(w_dCmn1) < 18 Then
@@ -457,7 +457,7 @@ Partial Module kj_DataChkCommon
                         w_sCmn = String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01")
                         w_dCmn2 = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"      '基準日
                         If kj_GetAge(w_sCmn, w_dCmn2, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
 
                             Else
 
@@ -497,7 +497,7 @@ Partial Module kj_DataChkCommon
                             w_sCmn = String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01")
                             w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"
                             If kj_GetAge(w_sCmn, w_sKijun, w_dCmn2) Then
-                                If CStr(w_dCmn1) = "?" Or CStr(w_dCmn2) = "?" Then
+                                If w_dCmn1 = "?" Or w_dCmn2 = "?" Then
                                 Else
                                     ' Warns when this relationship-2 member is at least as old as
                                     ' member 0. For example, ages 40 and 40, or 40 and 45, both
@@ -534,7 +534,7 @@ Partial Module kj_DataChkCommon
                         ' "07" gives "06", and "01" gives "12" of the year before.
                         w_dCmn2 = kj_GetZengetsuKijun()
                         If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
                             Else
                                 ' Only ages 55 to 64 pass. For example, 54 or 65 warns.
                                 If (55 <= CShort(w_dCmn1) And CShort(w_dCmn1) < 65) Then
@@ -565,7 +565,7 @@ Partial Module kj_DataChkCommon
                         w_dCmn1 = ""
                         w_dCmn2 = kj_GetZengetsuKijun()
                         If kj_GetAge(String.Concat(String.Concat(kj_se_private_rec(w_wId).D_05), "01"), w_dCmn2, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
                             Else
                                 ' Ages of 65 and over warn. An unknown age is skipped.
                                 If (65 <= CShort(w_dCmn1)) Then
@@ -957,7 +957,7 @@ Partial Module kj_DataChkCommon
                             w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"        '生年月日を取得
                             w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"
                             If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                                If CStr(w_dCmn1) = "?" Then
+                                If w_dCmn1 = "?" Then
                                 Else
                                     ' Members with a positive D17 who are under 55 at the
                                     ' reference date warn.
@@ -1533,7 +1533,7 @@ Partial Module kj_DataChkCommon
                     w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01" '生年月日を取得
                     w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"
                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                        If CStr(w_dCmn1) = "?" Then
+                        If w_dCmn1 = "?" Then
                         Else
                             ' A member aged 40 to 64 at the usual reference date, who is not 65 at
                             ' day 1001 of kj_strIniValNendoW and has D02 1 to 3, requires C45 to
@@ -1543,7 +1543,7 @@ Partial Module kj_DataChkCommon
                                 w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"
                                 w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & "1001"
                                 If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                                    If CStr(w_dCmn1) = "?" Then
+                                    If w_dCmn1 = "?" Then
                                     Else
                                         If CShort(w_dCmn1) <> 65 Then
                                             If String.Concat(kj_se_private_rec(w_wId).D_02) = "1" Or String.Concat(kj_se_private_rec(w_wId).D_02) = "2" Or String.Concat(kj_se_private_rec(w_wId).D_02) = "3" Then
@@ -1599,13 +1599,13 @@ Partial Module kj_DataChkCommon
                         w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"
                         w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"
                         If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
                             Else
                                 If 40 <= CShort(w_dCmn1) And CShort(w_dCmn1) < 65 Then
                                     w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"
                                     w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & "1001"
                                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                                        If CStr(w_dCmn1) = "?" Then
+                                        If w_dCmn1 = "?" Then
                                         Else
                                             If CShort(w_dCmn1) <> 65 Then
                                                 If String.Concat(kj_se_private_rec(w_wId).D_02) = "1" Or String.Concat(kj_se_private_rec(w_wId).D_02) = "2" Or String.Concat(kj_se_private_rec(w_wId).D_02) = "3" Then
@@ -1660,7 +1660,7 @@ Partial Module kj_DataChkCommon
                         w_sCmn = String.Concat(.D_05) & "01"
                         w_sKijun = kj_strIniValNengo & VB6.Format(kj_strIniValNendoW, "00") & VB6.Format(Mid(kj_strIniValUsedYear, 5, 2), "00") & "30"
                         If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                            If CStr(w_dCmn1) = "?" Then
+                            If w_dCmn1 = "?" Then
                             Else
                                 If CShort(w_dCmn1) >= 65 Then
                                     If IsNumeric(Trim(String.Concat(.D_17))) Then
@@ -1880,7 +1880,7 @@ Partial Module kj_DataChkCommon
                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
                         ' Ages under 75 pass for D02 1 to 3, and ages up to 110 pass for "4". Any
                         ' other D02 fails whenever the age is known.
-                        If CStr(w_dCmn1) = "?" Then
+                        If w_dCmn1 = "?" Then
                         ElseIf "1" <= String.Concat(.D_02) And String.Concat(.D_02) <= "3" And CShort(w_dCmn1) < 75 Then
                         ElseIf "4" = String.Concat(.D_02) And CShort(w_dCmn1) <= 110 Then
                         Else
@@ -1907,7 +1907,7 @@ Partial Module kj_DataChkCommon
                     w_sCmn = String.Concat(kj_se_private_rec(w_wId).D_05) & "01"
                     w_sKijun = kj_GetZengetsuKijun()
                     If kj_GetAge(w_sCmn, w_sKijun, w_dCmn1) Then
-                        If CStr(w_dCmn1) = "?" Then
+                        If w_dCmn1 = "?" Then
                         Else
                             ' Negative ages also fail.
                             If 0 <= CShort(w_dCmn1) And CShort(w_dCmn1) < 75 Then
