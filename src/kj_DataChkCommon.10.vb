@@ -9,7 +9,6 @@ Partial Module kj_DataChkCommon
     ''' must reset them before calling again.
     ''' </summary>
     Public Function SE_chkSetaiSixth() As Boolean
-        Dim strRt As String = ""
         On Error GoTo ErrorProc
 
         ' Starts as passed. Each of the first three groups sets False but does not return, so one

@@ -18,7 +18,6 @@ Partial Module kj_DataChkCommon
         Dim work_tanki_hiritu As Double
         Dim work_sonota_hiritu As Double
         Dim work_tokuSTD_hiritu As Double
-        Dim work_kantoku_hiritu As Double
         Dim work_age As String = ""
         Dim work_ed As Decimal
         Dim w_str1, w_str2 As String
@@ -83,7 +82,6 @@ Partial Module kj_DataChkCommon
             work_tanki_hiritu = 0
             work_sonota_hiritu = 0
             work_tokuSTD_hiritu = 0
-            work_kantoku_hiritu = 0
             datacheck_se_errors.err_no_244 = "0"
 
             '性別

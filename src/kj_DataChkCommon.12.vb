@@ -65,7 +65,6 @@ Partial Module kj_DataChkCommon
     '********************************************************************************
     Public Function KI_getKumiaiErrKind() As String
         Dim ix As Short
-        Dim cnt As Integer
         ' "0" is returned when the list is empty or holds neither "1" nor "2".
         Dim rtn As String = "0"
         Dim wk_flg As String
@@ -121,7 +120,6 @@ Partial Module kj_DataChkCommon
     '********************************************************************************
     Public Function SE_getSetaiErrKind() As String
         Dim ix As Short
-        Dim cnt As Integer
         Dim rtn As String = "0"
         Dim wk_flg As String
 

@@ -18,8 +18,6 @@ Partial Module kj_DataChkCommon
         Dim i As Short
         Dim total As Decimal
         Dim total2 As Decimal
-        Dim freeAmtTotal As Decimal
-        Dim chohyoAmtTotal As Decimal
 
         With kj_hs_details_rec
 

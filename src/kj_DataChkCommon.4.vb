@@ -76,9 +76,7 @@ Partial Module kj_DataChkCommon
 
     Public Function SE_chkSetaiCU() As Boolean
 
-        Dim errflag As Boolean = False
-
-        Dim all_OK_124 As Boolean
+        Dim all_OK As Boolean
 
         ' Initialize runs only when err_no_124 is Nothing, so existing error data survives
         ' repeated calls.
@@ -86,17 +84,17 @@ Partial Module kj_DataChkCommon
             datacheck_se_errors.Initialize()
         End If
 
-        all_OK_124 = SE_chkSetaiFirst()
+        all_OK = SE_chkSetaiFirst()
         ' VB And does not short-circuit, so all seven checks always run even after one fails.
         ' AndAlso would skip the remaining checks.
-        all_OK_124 = all_OK_124 And SE_chkSetaiSecond()
-        all_OK_124 = all_OK_124 And SE_chkSetaiThird()
-        all_OK_124 = all_OK_124 And SE_chkSetaiFourth()
-        all_OK_124 = all_OK_124 And SE_chkSetaiFifth()
-        all_OK_124 = all_OK_124 And SE_chkSetaiSixth()
-        all_OK_124 = all_OK_124 And SE_chkSetaiSeventh()
+        all_OK = all_OK And SE_chkSetaiSecond()
+        all_OK = all_OK And SE_chkSetaiThird()
+        all_OK = all_OK And SE_chkSetaiFourth()
+        all_OK = all_OK And SE_chkSetaiFifth()
+        all_OK = all_OK And SE_chkSetaiSixth()
+        all_OK = all_OK And SE_chkSetaiSeventh()
 
-        If all_OK_124 = True Then
+        If all_OK = True Then
             SE_chkSetaiCU = True
 
         Else

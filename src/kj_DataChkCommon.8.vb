@@ -15,11 +15,8 @@ Partial Module kj_DataChkCommon
         ' every failed rule.
         Dim errflg As Boolean = True
         Dim i As Short
-        Dim wkExist As Object
-        Dim wkSetai As Boolean
         Dim wkD_12 As Double
         Dim wkD_13 As Double
-        Dim wkD_15 As Double
         Dim wkD_16 As Double
         With kj_se_details_rec
             '1.入院期間、外来期間のチェック
@@ -307,9 +304,6 @@ Partial Module kj_DataChkCommon
             wkD_13 = 0
             If IsNumeric(Trim(.D_00)) Then
 
-                wkExist = False
-                wkSetai = False
-
                 For i = 0 To CShort(Trim(.D_00)) - 1
                     ' wkD_12 adds D_12 and D_13 from every record, and D_08 only when it is
                     ' positive. Example: records (D_08 5, D_12 2, D_13 0) and (D_08 -1, D_12 0,
@@ -320,7 +314,6 @@ Partial Module kj_DataChkCommon
                         wkD_12 = wkD_12 + CNum(kj_se_private_rec(i).D_08)
                     End If
 
-                    wkD_15 = wkD_15 + CNum(kj_se_private_rec(i).D_15)
                     wkD_16 = wkD_16 + CNum(kj_se_private_rec(i).D_16)
                     ' wkD_13 sums D_08, D_12 and D_13 over all records but leaves out record 0
                     ' when its D_02 is 4. In the example above, with record 0 at D_02 4, wkD_13 =

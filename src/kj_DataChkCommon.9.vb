@@ -9,7 +9,6 @@ Partial Module kj_DataChkCommon
 	'UPGRADE_NOTE: SE_chkSetaiFifth は、アップグレードされました。 'FC88B099-432D-41E0-965C-1DB8379E3DEE' をクリックしてください。
 	Public Function SE_chkSetaiFifth() As Boolean
 		
-		Dim strKeep As String = ""
 		Dim intSetaiNum_T As Short
 		Dim dblTzFutangaku_T As Double
 		Dim curTempKeigen As Decimal
