@@ -395,34 +395,34 @@ Partial Module kj_DataChkCommon
 
 			' Reused as a running total for the four balance checks that follow and reset to 0
 			' before each one.
-			Dim int1 As Decimal
+			Dim total As Decimal
 
 			'請求額総合計
-			int1 = 0
+			total = 0
 			' Blank or non-numeric amounts count as 0 in the sum.
 			If IsNumeric(Trim(.B_41)) Then
-				int1 = CDec(Trim(.B_41))
+				total = CDec(Trim(.B_41))
 			End If
 			If IsNumeric(Trim(.B_42)) Then
-				int1 = int1 + CDec(Trim(.B_42))
+				total = total + CDec(Trim(.B_42))
 			End If
 			If IsNumeric(Trim(.B_43)) Then
-				int1 = int1 + CDec(Trim(.B_43))
+				total = total + CDec(Trim(.B_43))
 			End If
 			If IsNumeric(Trim(.B_44)) Then
-				int1 = int1 + CDec(Trim(.B_44))
+				total = total + CDec(Trim(.B_44))
 			End If
 			If IsNumeric(Trim(.B_45)) Then
-				' When B_45 is numeric, int1 becomes the difference between B_45 and the sum of
-				' B_41 to B_44. When it is not, int1 stays the sum itself and the tolerance is
+				' When B_45 is numeric, total becomes the difference between B_45 and the sum of
+				' B_41 to B_44. When it is not, total stays the sum itself and the tolerance is
 				' applied to that. Example: 1000 + 500 + 0 + 300 = 1800, and B_45 = 1900 gives
 				' 100, which passes.
-				int1 = CDec(Trim(.B_45)) - int1
+				total = CDec(Trim(.B_45)) - total
 			End If
 
 			' The tolerance is inclusive here, so a difference of exactly 200 passes. The E-side
 			' checks use strict bounds.
-			If -200 <= int1 And int1 <= 200 Then
+			If -200 <= total And total <= 200 Then
 				datacheck_se_errors.err_no_050 = "0"
 			Else
 				datacheck_se_errors.err_no_050 = "1"
@@ -436,31 +436,31 @@ Partial Module kj_DataChkCommon
 			End If
 
 			'請求額総合計
-			int1 = 0
+			total = 0
 			' Starts from B_45 and subtracts B_46, B_47, B_48 and B_51, then compares the result
 			' with B_49. Example: 10000 - 7000 - 0 - 1000 - 500 = 1500, and B_49 = 1600 gives a
 			' difference of 100, which passes.
 			If IsNumeric(Trim(.B_45)) Then
-				int1 = CDec(Trim(.B_45))
+				total = CDec(Trim(.B_45))
 			End If
 			If IsNumeric(Trim(.B_46)) Then
-				int1 = int1 - CDec(Trim(.B_46))
+				total = total - CDec(Trim(.B_46))
 			End If
 			If IsNumeric(Trim(.B_47)) Then
-				int1 = int1 - CDec(Trim(.B_47))
+				total = total - CDec(Trim(.B_47))
 			End If
 			If IsNumeric(Trim(.B_48)) Then
-				int1 = int1 - CDec(Trim(.B_48))
+				total = total - CDec(Trim(.B_48))
 			End If
 			If IsNumeric(Trim(.B_51)) Then
-				int1 = int1 - CDec(Trim(.B_51))
+				total = total - CDec(Trim(.B_51))
 			End If
 
 			If IsNumeric(Trim(.B_49)) Then
-				int1 = CDec(Trim(.B_49)) - int1
+				total = CDec(Trim(.B_49)) - total
 			End If
 
-			If -200 <= int1 And int1 <= 200 Then
+			If -200 <= total And total <= 200 Then
 				datacheck_se_errors.err_no_053 = "0"
 			Else
 				datacheck_se_errors.err_no_053 = "1"
@@ -603,26 +603,26 @@ Partial Module kj_DataChkCommon
 				SE_chkSetaiFirst = False
 			End If
 
-			int1 = 0
+			total = 0
 			If IsNumeric(Trim(.E_41)) Then
-				int1 = CDec(Trim(.E_41))
+				total = CDec(Trim(.E_41))
 			End If
 			If IsNumeric(Trim(.E_42)) Then
-				int1 = int1 + CDec(Trim(.E_42))
+				total = total + CDec(Trim(.E_42))
 			End If
 			If IsNumeric(Trim(.E_43)) Then
-				int1 = int1 + CDec(Trim(.E_43))
+				total = total + CDec(Trim(.E_43))
 			End If
 			If IsNumeric(Trim(.E_44)) Then
-				int1 = int1 + CDec(Trim(.E_44))
+				total = total + CDec(Trim(.E_44))
 			End If
 			If IsNumeric(Trim(.E_45)) Then
-				int1 = CDec(Trim(.E_45)) - int1
+				total = CDec(Trim(.E_45)) - total
 			End If
 
 			' The bounds are strict here, so a difference of exactly 200 or -200 fails. The
 			' matching B check allows it.
-			If -200 < int1 And int1 < 200 Then
+			If -200 < total And total < 200 Then
 				datacheck_se_errors.err_no_083 = "0"
 			Else
 				datacheck_se_errors.err_no_083 = "1"
@@ -638,27 +638,27 @@ Partial Module kj_DataChkCommon
 
 			' Same balance as for B_49, but subtracting E_46, E_47, E_48 and E_50 from E_45 and
 			' comparing the result with E_49.
-			int1 = 0
+			total = 0
 			If IsNumeric(Trim(.E_45)) Then
-				int1 = CDec(Trim(.E_45))
+				total = CDec(Trim(.E_45))
 			End If
 			If IsNumeric(Trim(.E_46)) Then
-				int1 = int1 - CDec(Trim(.E_46))
+				total = total - CDec(Trim(.E_46))
 			End If
 			If IsNumeric(Trim(.E_47)) Then
-				int1 = int1 - CDec(Trim(.E_47))
+				total = total - CDec(Trim(.E_47))
 			End If
 			If IsNumeric(Trim(.E_48)) Then
-				int1 = int1 - CDec(Trim(.E_48))
+				total = total - CDec(Trim(.E_48))
 			End If
 			If IsNumeric(Trim(.E_50)) Then
-				int1 = int1 - CDec(Trim(.E_50))
+				total = total - CDec(Trim(.E_50))
 			End If
 			If IsNumeric(Trim(.E_49)) Then
-				int1 = CDec(Trim(.E_49)) - int1
+				total = CDec(Trim(.E_49)) - total
 			End If
 
-			If -200 < int1 And int1 < 200 Then
+			If -200 < total And total < 200 Then
 				datacheck_se_errors.err_no_086 = "0"
 			Else
 				datacheck_se_errors.err_no_086 = "1"
